@@ -1,0 +1,57 @@
+Partial Class SmbSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Para1C As System.Windows.Forms.TextBox
+    Friend WithEvents IsothermC As System.Windows.Forms.ComboBox
+    Friend WithEvents CompNameC As System.Windows.Forms.TextBox
+    Friend WithEvents CompLblB As System.Windows.Forms.Label
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents Para2B As System.Windows.Forms.TextBox
+    Friend WithEvents Para1B As System.Windows.Forms.TextBox
+    Friend WithEvents IsothermB As System.Windows.Forms.ComboBox
+    Friend WithEvents CompNameB As System.Windows.Forms.TextBox
+    Friend WithEvents IsothermLbl As System.Windows.Forms.Label
+    Friend WithEvents CompNameLbl As System.Windows.Forms.Label
+    Friend WithEvents IsothermBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Para1UnitA As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2UnitA As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2UnitB As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1UnitB As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1UnitC As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1UnitD As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1UnitE As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1UnitF As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2UnitC As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2UnitD As System.Windows.Forms.RichTextBox
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Para2UnitE As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2UnitF As System.Windows.Forms.RichTextBox
+    Friend WithEvents IsothermEq As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para1Lbl As System.Windows.Forms.RichTextBox
+    Friend WithEvents Para2Lbl As System.Windows.Forms.RichTextBox
+    Friend WithEvents AdsNameLbl As System.Windows.Forms.Label
+    Friend WithEvents ConcBox As System.Windows.Forms.GroupBox
+    Friend WithEvents ConcFF As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFE As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFD As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFC As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFB As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFA As System.Windows.Forms.TextBox
+    Friend WithEvents ConcFLbl As System.Windows.Forms.Label
+    Friend WithEvents ConcUnitBox As System.Windows.Forms.GroupBox
+    Friend WithEvents ConcUnit As System.Windows.Forms.ComboBox
+    Friend WithEvents ConcUnitLbl As System.Windows.Forms.Label
+    Friend WithEvents KfavF As System.Windows.Forms.TextBox
+    Friend WithEvents KfavE As System.Windows.Forms.TextBox
+    Friend WithEvents KfavD As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents KfavC As System.Windows.Forms.TextBox
+    Friend WithEvents KfavB As System.Windows.Forms.TextBox
+    Friend WithEvents KfavA As System.Windows.Forms.TextBox
+    Friend WithEvents KfavUnitLbl As System.Windows.Forms.RichTextBox
+    Friend WithEvents CompLbl3F As System.Windows.Forms.Label
+    Friend WithEvents CompLbl3E As System.Windows.Forms.Label
+    Friend WithEvents CompLbl3D As System.Windows.Forms.Label
+    Friend WithEvents CompLbl3C As System.Windows.Forms.Label
+    Friend WithEvents CompLbl3B As System.Windows.Forms.Label
+End Class
