@@ -202,6 +202,64 @@ Partial Public Class Jalnovia
         SmbRunSetup()
     End Sub
 
+    ''' <summary>
+    ''' The setup a run starts from: the active child, or the setup that a result window was
+    ''' called from.
+    ''' </summary>
+    Private Function ActiveSetup() As SmbSetup
+        Dim c As Object = Me.ActiveMdiChild
+        If c.Name = "SmbSetup" Then
+            Return CType(c, SmbSetup)
+        End If
+        Return CType(c.CalledFrom, SmbSetup)
+    End Function
+
+    Public Sub TmbRunSetup()
+        Dim s As SmbSetup = ActiveSetup()
+        Dim t As New TmbRes
+        t.MdiParent = Me
+        t.CalledFrom = s
+        s.SetTmbRes(t)
+        t.Text = NewFormTitle(s.Text & " - TMB")
+        t.Show()
+    End Sub
+
+    Public Sub SmbRunSetup()
+        Dim s As SmbSetup = ActiveSetup()
+        Dim r As New SmbRes
+        Dim z, k As Integer
+        With r
+            .MdiParent = Me
+            .CalledFrom = s
+            .DataFile = System.IO.Path.Combine(s.DirName, s.FileName)
+            .NumComponent = s.NumComponents
+            For k = 1 To s.NumComponents
+                .ComponentName(k) = s.ComponentName(k)
+                .Isotherm(k) = s.Isotherm(k)
+                .IsothermParameter1(k) = s.IsothermParameter1(k)
+                .IsothermParameter2(k) = s.IsothermParameter2(k)
+                .Kfav(k) = s.Kfav(k)
+                .ConcFeed(k) = s.ConcFeed(k)
+                .ConcDesorbent(k) = s.ConcDesorbent(k)
+                .ConcPrecharge(k) = s.ConcPrecharge(k)
+            Next
+            .AdsorbentName = s.AdsorbentName
+            .DesorbentName = s.DesorbentName
+            .ColDiameter = s.ColDiameter
+            .ColLength = s.ColLength
+            .BedPorosity = s.BedPorosity
+            .FluidRecycle = s.FluidRecycle
+            For z = 1 To 4
+                .ColsInZone(z) = s.ColsInZone(z)
+                .FlowRate(z) = s.FlowRate(z)
+            Next
+            .ShiftInterval = s.ShiftInterval
+            .SetTmax()
+            .Text = NewFormTitle(s.Text & " - SMB")
+            .Show()
+        End With
+    End Sub
+
     Private Sub MenuCascade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuCascade.Click
         LayoutMdi(MdiLayout.Cascade)
     End Sub

@@ -160,6 +160,41 @@ Partial Public Class SmbSetup
         End With
     End Sub
 
+    ''' <summary>
+    ''' Copies this setup into a TmbRes and calculates it. ColLength is set before the zone
+    ''' lengths and FluidRecycle before the last of them, as ZoneLength requires.
+    ''' </summary>
+    Friend Sub SetTmbRes(ByVal t As TmbRes)
+        Dim z, k As Integer
+        With t
+            .DataFile = System.IO.Path.Combine(DirName, FileName)
+            .ColLength = ColLength
+            .FluidRecycle = FluidRecycle
+            .NumComponents = NumComponents
+            For k = 1 To NumComponents
+                .ComponentName(k) = ComponentName(k)
+                .CF(k) = ConcFeed(k)
+                .CD(k) = ConcDesorbent(k)
+            Next
+            For z = 1 To 4
+                .ZoneLength(z) = ColsInZone(z) * ColLength
+                .v(z) = TmbFluidVelocity(z)
+                For k = 1 To NumComponents
+                    .Alpha(z, k) = TmbAlpha(z, k)
+                    .Beta(z, k) = TmbBeta(z, k)
+                Next
+            Next
+            .vS = TmbSolidVelocity
+            .Calculate()
+            .Description = vbCrLf
+        End With
+    End Sub
+
+    Private Sub UpdateTmbPreview()
+        SetTmbRes(TmbPreview)
+        TmbPreview.Show()
+    End Sub
+
     Private Sub Simulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Simulation.Click
         Dim Parent As Jalnovia = ParentForm
         ' The page in use decides whether an SMB run or a TMB run is set up.
