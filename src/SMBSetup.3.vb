@@ -94,7 +94,7 @@ Partial Public Class SmbSetup
     ''' </summary>
     Dim rtfFreundlichPara1UnitA As String = _ArialNarrow & "\fs16 "
     Dim rtfFreundlichCsPara1UnitB As String = "\up6\fs15 1\fs16 -\fs15 1\fs16 /\i n\i0\up0\fs2  \fs16\up0 m\up6 -\fs15 3+\fs15 3\fs16 /\i n\i0" & _post
-    Dim rtfFreundlichQPara1UnitB As String = "\up6\fs15 1\fs16 -\fs15 1\fs16 /\i n\i0\up0\fs2  \fs16 kg\up6\fs16 -\fs15 1\fs0  \fs16\up0 m\up6\fs15 3\fs16 /\i n\i0" & _post
+    Dim rtfFreundlichQPara1UnitB As String = "\up6\fs15 1\fs16 -\fs15 1\fs16 /\i n\i0\up0\fs2  \fs16 kg\up6\fs16 -\fs15 1\fs2  \fs16\up0 m\up6\fs15 3\fs16 /\i n\i0" & _post
     Dim rtfFreundlichPara2Unit As String = _Arial & "\fs16   -\up6 " & _post
 
     Dim rtfLangmuir_i_CsEq As String = _Gothic_Symbol & _Csi & _eq & _rhop & _qmi & _ai & _Ci & _
@@ -132,11 +132,11 @@ Partial Public Class SmbSetup
     ''' <summary>
     ''' As with the Freundlich units, A leaves the group open and B supplies the closing _post.
     ''' </summary>
-    Dim rtfLangmuirPara2UnitA As String = _ArialNarrow & "\fs16 m\up6\fs15 3\fs0  \fs16\up0 /\fs0  \fs16 "
+    Dim rtfLangmuirPara2UnitA As String = _ArialNarrow & "\fs16 m\up6\fs15 3\fs2  \fs16\up0 /\fs2  \fs16 "
     Dim rtfLangmuirPara2UnitB As String = _post
 
 
-    Dim rtfKfavUnitLbl As String = _Only_Gothic & "\i\fs16\i0\dn6 f\up0\fs1  \fs18\i a\i0\fs1  \fs18\dn6 v \up0\i0 in " & _post
+    Dim rtfKfavUnitLbl As String = _Only_Gothic & "\i\fs16\i0\dn6 f\up0\fs2  \fs18\i a\i0\fs2  \fs18\dn6 v \up0\i0 in " & _post
 
 #End Region ' Labels
 

@@ -119,8 +119,8 @@ Partial Public Class SmbSetup
             tagNo = tagNo + 1
         Next
 
-        KfavLbl.Rtf = _pre + "{\fonttbl_f0Gothic}" + _view _
-                        + "\i\f0\fs18 K\i0\fs1  \fs16\dn6 f\up0\fs1  \fs18\i a\i0\fs1  \fs18\dn6 v " + _post
+        KfavLbl.Rtf = _pre + "{\fonttbl" + _f0Gothic + "}" + _view _
+                        + "\i\f0\fs18 K\i0\fs2  \fs16\dn6 f\up0\fs2  \fs18\i a\i0\fs2  \fs18\dn6 v " + _post
         FlowRatePanel.Left = 4
         FlowRatePanel.Top = 21
         ApparatusPanel.Left = 4
@@ -291,17 +291,17 @@ Partial Public Class SmbSetup
                     Parameter.Item(i).Dispose()
                 End If
             Next
-            ' Both dimensions of LblBox start at 1 in use; row 0 and column 0 are never filled.
+            ' Both dimensions of p start at 1 in use; row 0 and column 0 are never filled.
             ' Example: MaxNumComp = 3 gives indices (0..4, 0..3), with 4 × 3 labels created.
-            ReDim LblBox(5 - 1, MaxNumComp + 1 - 1)
+            ReDim p(5 - 1, MaxNumComp + 1 - 1)
             For i = 1 To MaxNumComp
                 For k = 1 To 5 - 1
-                    LblBox(k, i) = New Label
-                    LblBox(k, i).Size = New System.Drawing.Size(66, 20)
-                    LblBox(k, i).Font = New System.Drawing.Font("MS UI Gothic", 9, FontStyle.Regular)
-                    LblBox(k, i).BorderStyle = BorderStyle.Fixed3D
-                    LblBox(k, i).TextAlign = ContentAlignment.MiddleCenter
-                    DirectionPanel.Controls.Add(LblBox(k, i))
+                    p(k, i) = New Label
+                    p(k, i).Size = New System.Drawing.Size(66, 20)
+                    p(k, i).Font = New System.Drawing.Font("MS UI Gothic", 9, FontStyle.Regular)
+                    p(k, i).BorderStyle = BorderStyle.Fixed3D
+                    p(k, i).TextAlign = ContentAlignment.MiddleCenter
+                    DirectionPanel.Controls.Add(p(k, i))
                 Next
             Next
         End Set

@@ -226,7 +226,7 @@ Partial Public Class SmbSetup
         Para1Lbl.Rtf = LFirstPart
         ' Para2Lbl gets its own header from _pre, a font table and _view, while Para1Lbl starts
         ' from _Gothic_Symbol.
-        LSecPart = _pre & "{\fonttbl_f0Gothic}" & _view & "\f0\fs18 " & LSecPart & "\par}"
+        LSecPart = _pre & "{\fonttbl" & _f0Gothic & "}" & _view & "\f0\fs18 " & LSecPart & "\par}"
         Para2Lbl.Rtf = LSecPart
 
         For i = 1 To MaxNumComp

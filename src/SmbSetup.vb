@@ -6,16 +6,16 @@ Partial Public Class SmbSetup
 
 #Region " Windows フォーム デザイナで生成されたコード "
 
-    Dim rtfHenryEq As String
-    Dim rtfFreundlichEq As String
-    Dim rtfLangmuir_i_Eq As String
-    Dim rtfLangmuirEq As String
-    Dim rtfLangmuir1Eq As String
-    Dim rtfLangmuir2Eq As String
+    Dim rtfHenryEq As String = ""
+    Dim rtfFreundlichEq As String = ""
+    Dim rtfLangmuir_i_Eq As String = ""
+    Dim rtfLangmuirEq As String = ""
+    Dim rtfLangmuir1Eq As String = ""
+    Dim rtfLangmuir2Eq As String = ""
 
-    Dim rtfHenryPara1Unit As String
-    Dim rtfFreundlichPara1unitB As String
-    Dim rtfLangmuirPara1Unit As String
+    Dim rtfHenryPara1Unit As String = ""
+    Dim rtfFreundlichPara1unitB As String = ""
+    Dim rtfLangmuirPara1Unit As String = ""
 
 #Region " Public Declarations "
     ''' <summary>
