@@ -219,9 +219,10 @@ Partial Public Class Jalnovia
         Dim t As New TmbRes
         t.MdiParent = Me
         t.CalledFrom = s
-        s.SetTmbRes(t)
         t.Text = NewFormTitle(s.Text & " - TMB")
+        ' Shown first: TmbRes_Load clears the profile that Calculate makes.
         t.Show()
+        s.SetTmbRes(t)
     End Sub
 
     Public Sub SmbRunSetup()

@@ -191,8 +191,8 @@ Partial Public Class SmbSetup
     End Sub
 
     Private Sub UpdateTmbPreview()
-        SetTmbRes(TmbPreview)
         TmbPreview.Show()
+        SetTmbRes(TmbPreview)
     End Sub
 
     Private Sub Simulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Simulation.Click
