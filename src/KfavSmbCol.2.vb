@@ -45,17 +45,11 @@ Partial Module KfavSmbCol
 
         ' Stored point m is grid node m * iStride, the last one capped at Nx. iStride is the stride
         ' with which SmbRes.Calculate thinned Nx to NxMem (the smallest one leaving at most 100
-        ' steps); for any other NxMem, the smallest stride giving no more than NxMem + 1 points.
+        ' steps).
         iStride = 1
         While (Nx \ iStride > 100)
             iStride += 1
         End While
-        If Math.Ceiling(Nx / iStride) <> NxMem Then
-            iStride = 1
-            While (Math.Ceiling(Nx / iStride) > NxMem And iStride < Nx)
-                iStride += 1
-            End While
-        End If
         Dim NodeOf(NxMem) As Integer
         For m = 0 To NxMem
             NodeOf(m) = Math.Min(m * iStride, Nx)
@@ -95,15 +89,6 @@ Partial Module KfavSmbCol
                     Cs(j, i, k) = K1 * C0(k) / (1.0 + a1 * C0(k))
                 Next j : Next i
         Next k
-
-        ' Rows not reached are marked with -1
-        For it = 0 To NtMem
-            Cpro(1, 0, 0, it) = -1
-        Next it
-        For it = 0 To CtraExt.GetUpperBound(0)
-            CtraExt(it, 0) = -1
-            CtraRaf(it, 0) = -1
-        Next it
 
         ' Coordinates of the stored points in grid steps from the desorbent port, and the initial
         ' profile
