@@ -476,17 +476,20 @@ Partial Public Class SmbSetup
 
     Private Sub SUnit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
             Handles SUnit.SelectedIndexChanged
-        ' With Ctrl held, TShift or vS is converted into the chosen unit and written to Solid. The
-        ' unit text is put back to TUnit or uUnit only if SetValidValue returns True. Without Ctrl
-        ' the change is handled as a new Solid value.
+        ' With Ctrl held, TShift or vS is converted into the chosen unit and written to Solid; the
+        ' fluid velocities v, which share uUnit, are converted with vS. The unit text (and v) is
+        ' put back only if SetValidValue returns True. Without Ctrl the change is handled as a new
+        ' Solid value.
         If (sender.ModifierKeys And Keys.Control) = Keys.Control Then
             Dim CF As Decimal
             If InSmbPage Then
                 CF = ConversionFactor("time", TUnit) / ConversionFactor("time", SUnit.Text) * TShift
                 If SetValidValue(Solid, CF, 0) Then SUnit.Text = TUnit
             ElseIf InTmbPage Then
-                CF = ConversionFactor("velocity", uUnit) / ConversionFactor("velocity", SUnit.Text) * vS
-                If SetValidValue(Solid, CF, 0) Then SUnit.Text = uUnit
+                CF = ConversionFactor("velocity", uUnit) / ConversionFactor("velocity", SUnit.Text)
+                Dim vOld() As Decimal = v.Clone()
+                For i As Integer = 1 To 4 : v(i) *= CF : Next
+                If SetValidValue(Solid, CF * vS, 0) Then v = vOld : SUnit.Text = uUnit
             End If
         Else
             Solid_ValueChanged(sender, e)

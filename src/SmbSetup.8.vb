@@ -129,8 +129,8 @@ Partial Public Class SmbSetup
             AUnit = "mol"
         End If
 
-        ' Holding Shift converts feed and desorbent concentrations; otherwise only the unit is
-        ' relabelled.
+        ' Holding Shift converts feed, desorbent and initial concentrations; otherwise only the
+        ' unit is relabelled.
         If (sender.ModifierKeys And System.Windows.Forms.Keys.Shift) <> System.Windows.Forms.Keys.Shift Then
             CUnit = ConcUnit.Text
             DataModified(True)
@@ -142,6 +142,8 @@ Partial Public Class SmbSetup
             ChangeVar(ConcF(I), ConcF(I).Text)
             ConcD(I).Text = ComSub.RoundF8(CDec(ConcD(I).Text * Fac))
             ChangeVar(ConcD(I), ConcD(I).Text)
+            Conc0(I).Text = ComSub.RoundF8(CDec(Conc0(I).Text * Fac))
+            ChangeVar(Conc0(I), Conc0(I).Text)
         Next
         ' CUnit must be updated only after the loop, because it supplies the old unit to Fac.
         CUnit = ConcUnit.Text
@@ -296,6 +298,7 @@ Partial Public Class SmbSetup
             ' rejected, the unit selection reverts to DUnit.
             Dim NewValue As Decimal = ComSub.ConversionFactor("length", DUnit) / ComSub.ConversionFactor("length", DiamUnit.Text) * Diameter
             If SetPositiveValue(Diameter, Diam, CStr(NewValue)) > 0 Then
+                S = CDec(Math.PI * Diameter * Diameter / 4)
                 DUnit = DiamUnit.Text
             Else
                 DiamUnit.Text = DUnit
