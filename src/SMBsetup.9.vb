@@ -320,6 +320,9 @@ Partial Public Class SmbSetup
         If DoNotHandleEvents Then Exit Sub
 
         Dim Delta, QDEquiv, QEEquiv, QFEquiv, QLEquiv As Decimal
+        ' Reading Value first commits typed text (its ValueChanged runs this handler in full), so
+        ' the stored flows below already hold that value and a Leave does not apply it twice.
+        Dim x As Decimal = sender.Value
 
         ' The external streams are differences of Q: QE = Q(1)-Q(2), QF = Q(3)-Q(2), QR =
         ' Q(3)-Q(4), QL = Q(4), and QD = Q(1)-Q(4) with recycle or Q(1) without. With Q = 10, 4,
@@ -332,7 +335,7 @@ Partial Public Class SmbSetup
                 Else
                     QDEquiv = Q(1)
                 End If
-                Delta = QD.Value - QDEquiv
+                Delta = x - QDEquiv
                 ' A zero change exits before anything is written, so a Leave that follows
                 ' ValueChanged does no work.
                 If CDbl(Delta) = 0 Then
@@ -361,7 +364,7 @@ Partial Public Class SmbSetup
 
             Case "QE"
                 QEEquiv = Q(1) - Q(2)
-                Delta = QE.Value - QEEquiv
+                Delta = x - QEEquiv
                 If CDbl(Delta) = 0 Then
                     Exit Sub
                 End If
@@ -384,7 +387,7 @@ Partial Public Class SmbSetup
 
             Case "QF"
                 QFEquiv = Q(3) - Q(2)
-                Delta = QF.Value - QFEquiv
+                Delta = x - QFEquiv
                 If CDbl(Delta) = 0 Then
                     Exit Sub
                 End If
@@ -400,7 +403,7 @@ Partial Public Class SmbSetup
 
             Case "QR"
                 QLEquiv = Q(3) - Q(4)
-                Delta = QR.Value - QLEquiv
+                Delta = x - QLEquiv
                 If CDbl(Delta) = 0 Then
                     Exit Sub
                 End If

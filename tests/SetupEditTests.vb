@@ -1,0 +1,115 @@
+Imports System.IO
+Imports System.Reflection
+
+Public Class SetupEditTests
+
+    ''' <summary>
+    ''' The main window started with a setup file on the command line: two components with Henry
+    ''' constants 0.9 and 0.3, feed 1 mol/m3, column 2 cm x 100 cm, porosity 0.46, 2 columns a zone,
+    ''' flow rates I..IV 30, 50, 40, 60 cm3/min with recycle, shift 5 min. The setup is its only child.
+    ''' </summary>
+    Friend Shared Function OpenSetup() As Jalnovia
+        Dim dat As String = Path.GetTempFileName()
+        Dim lines As New List(Of String) From {"# Jalnovia data file", "SupportedIsotherms = Henry|Langmuir(indep.)",
+            "SolidPhaseVariable = Cs", "MaxNumComponents   = 4", "NumComponents = 2"}
+        For k As Integer = 1 To 2
+            lines.AddRange({k & ")Component   = Comp " & k, k & ")Isotherm    = Henry", k & ")Parameter1  = " & (1.5 - 0.6 * k) & " -",
+                k & ")Parameter2  = 0", k & ")Kfav        = 1 min-1", k & ")C.Feed      = 1 mol/m3",
+                k & ")C.Desorbent = 0 mol/m3", k & ")C.Precharge = 0 mol/m3"})
+        Next
+        lines.AddRange({"Desorbent     = ", "Adsorbent     = ", "ColDiameter   = 2 cm", "ColLength     = 100 cm",
+            "BedPorosity   = 0.46", "ColsInZoneI   = 2", "ColsInZoneII  = 2", "ColsInZoneIII = 2", "ColsInZoneIV  = 2",
+            "FlowRateI     = 30 cm3/min", "FlowRateII    = 50 cm3/min", "FlowRateIII   = 40 cm3/min",
+            "FlowRateIV    = 60 cm3/min", "FluidRecycle  = True", "ShiftInterval = 5 min", "Memo: "})
+        File.WriteAllLines(dat, lines)
+        Dim main As New Jalnovia(New String() {dat})
+        File.Delete(dat)
+        main.Show()
+        Return main
+    End Function
+
+    ''' <summary>Holds modifier keys as a handler reads them, late bound, from its sender.</summary>
+    Public Class KeysHeld
+        Public ModifierKeys As Keys
+    End Class
+
+    ''' <summary>Types text into a number box as a user does, leaving it uncommitted.</summary>
+    Private Shared Sub TypeInto(box As NumericUpDown, text As String)
+        For Each c As Control In box.Controls
+            If TypeOf c Is TextBox Then c.Text = text
+        Next
+    End Sub
+
+    ''' <summary>Runs a private handler of the setup as its event would.</summary>
+    Private Shared Sub RunHandler(s As SmbSetup, name As String, sender As Object)
+        GetType(SmbSetup).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(s, {sender, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' A unit chosen with Shift (column diameter, concentration) or Ctrl (solid velocity on the TMB
+    ''' page) converts the shown numbers, so the setup keeps its meaning in SI units. Each combo item
+    ''' is chosen with its handler detached, then the handler runs with the key held.
+    ''' </summary>
+    <Fact>
+    Public Sub UnitChangesWithShiftOrCtrlKeepTheSetup()
+        Using main As Jalnovia = OpenSetup()
+            Dim s As SmbSetup = CType(main.MdiChildren(0), SmbSetup)
+            s.Conc0A.Text = "0.5"
+            Dim state = Function() New Decimal() {s.ColDiameter, s.FlowRate(1), s.FlowRate(2), s.FlowRate(3),
+                                                  s.FlowRate(4), s.TmbSolidVelocity, s.ConcFeed(1), s.ConcPrecharge(1)}
+            Dim before() As Decimal = state()
+
+            Dim diam As ComboBox = s.DiamUnit
+            s.DiamUnit = Nothing
+            diam.Text = "mm"
+            s.DiamUnit = diam
+            RunHandler(s, "DiamUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Shift})
+            Assert.Equal("20", s.Diam.Text)
+            Assert.Equal(before, state())
+            s.TabControl.SelectedTab = s.TmbPage
+            Dim Q() As Decimal = {s.FlowRate(1), s.FlowRate(2), s.FlowRate(4)}
+            s.FluidII.Value += 1                                ' velocity2Q rebuilds every flow rate
+            Assert.Equal(Q, {s.FlowRate(1), s.FlowRate(2), s.FlowRate(4)})
+            Assert.NotEqual(before, state())
+            before = state()
+
+            Dim conc As ComboBox = s.ConcUnit
+            s.ConcUnit = Nothing
+            conc.Text = "kmol/m3"
+            s.ConcUnit = conc
+            RunHandler(s, "ConcUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Shift})
+            Assert.Equal("0.0005", s.Conc0A.Text)
+            Assert.Equal(before, state())
+
+            Dim unit As ComboBox = s.SUnit
+            s.SUnit = Nothing
+            unit.Text = "cm/h"
+            s.SUnit = unit
+            RunHandler(s, "SUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Control})
+            Assert.Equal("cm/h", s.SUnit.Text)
+            Assert.Equal(before, state())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' An external flow typed on the SMB page and committed by leaving the box is taken once: with
+    ''' recycle, D 30 -> 40 moves zone IV from 60 to 70, and E then 30 -> 25 moves zones III..I.
+    ''' </summary>
+    <Fact>
+    Public Sub ExternalFlowTypedAndLeftIsTakenOnce()
+        Using main As Jalnovia = OpenSetup()
+            Dim s As SmbSetup = CType(main.MdiChildren(0), SmbSetup)
+            s.TabControl.SelectedTab = s.SmbPage
+            Assert.Equal(30D, s.QD.Value)
+            TypeInto(s.QD, "40")
+            RunHandler(s, "Qex_ValueChanged", s.QD)             ' QD.Leave
+            Assert.Equal(40D, s.QD.Value)
+            Assert.Equal(70D, s.FluidIV.Value)
+            TypeInto(s.QE, "25")
+            RunHandler(s, "Qex_ValueChanged", s.QE)             ' QE.Leave
+            Assert.Equal(25D, s.QE.Value)
+            Assert.Equal({70D, 45D, 55D, 35D}, {s.FluidIV.Value, s.FluidIII.Value, s.FluidII.Value, s.FluidI.Value})
+        End Using
+    End Sub
+
+End Class
