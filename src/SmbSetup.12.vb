@@ -99,7 +99,7 @@ Partial Public Class SmbSetup
             End If
             If AutoCalc.Checked Then
                 UpdateTmbPreview()
-            ElseIf Not (TmbPreview Is Nothing) Then
+            ElseIf Not (TmbPreview Is Nothing) AndAlso Not TmbPreview.IsDisposed Then
                 TmbPreview.Newest = False
             End If
         Else

@@ -30,4 +30,39 @@ Public Class TmbRunTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Simulation > Show & update opens a preview of the active setup. With Auto update off an edit
+    ''' marks it " * Not updated *", and Show & update recalculates it and clears the mark. Once the
+    ''' preview is closed, an edit is still taken and Show & update opens a new one.
+    ''' </summary>
+    <Fact>
+    Public Sub PreviewFollowsTheSetupAndReopensAfterClose()
+        Using main As New Jalnovia(New String() {})
+            Dim s As SmbSetup = SetupTests.NewSetup(main)
+            main.MenuUpdateTmbPreview.PerformClick()
+            Dim p As TmbRes = CType(main.ActiveMdiChild, TmbRes)
+            Assert.Same(s, p.CalledFrom)
+            Assert.InRange(Val(p.YEA.Text) + Val(p.YRA.Text), 99.0, 101.0)
+            Dim before As String = p.YEA.Text & p.YRB.Text
+
+            s.Activate()
+            s.TabControl.SelectedTab = s.SmbPage
+            s.FluidII.Value += 1
+            Assert.EndsWith(" * Not updated *", p.Text)
+            Assert.Equal(before, p.YEA.Text & p.YRB.Text)
+            main.MenuUpdateTmbPreview.PerformClick()
+            Assert.False(p.Text.EndsWith("*"), p.Text)
+            Assert.NotEqual(before, p.YEA.Text & p.YRB.Text)
+
+            p.Close()
+            s.Activate()
+            s.FluidII.Value += 1
+            Assert.True(s.DataChanged)
+            main.MenuUpdateTmbPreview.PerformClick()
+            Dim p2 As TmbRes = CType(main.ActiveMdiChild, TmbRes)
+            Assert.NotSame(p, p2)
+            Assert.Same(s, p2.CalledFrom)
+        End Using
+    End Sub
+
 End Class
