@@ -46,9 +46,21 @@ Public Class SetupEditTests
     End Sub
 
     ''' <summary>
+    ''' Chooses a unit in a combo box of the setup with its handler detached, then runs the handler
+    ''' with the given modifier keys held.
+    ''' </summary>
+    Private Shared Sub ChooseUnit(s As SmbSetup, combo As String, unit As String, held As Keys)
+        Dim p As PropertyInfo = GetType(SmbSetup).GetProperty(combo, BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim box As ComboBox = p.GetValue(s)
+        p.SetValue(s, Nothing)
+        box.Text = unit
+        p.SetValue(s, box)
+        RunHandler(s, combo & "_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = held})
+    End Sub
+
+    ''' <summary>
     ''' A unit chosen with Shift (column diameter, concentration) or Ctrl (solid velocity on the TMB
-    ''' page) converts the shown numbers, so the setup keeps its meaning in SI units. Each combo item
-    ''' is chosen with its handler detached, then the handler runs with the key held.
+    ''' page) converts the shown numbers, so the setup keeps its meaning in SI units.
     ''' </summary>
     <Fact>
     Public Sub UnitChangesWithShiftOrCtrlKeepTheSetup()
@@ -59,11 +71,7 @@ Public Class SetupEditTests
                                                   s.FlowRate(4), s.TmbSolidVelocity, s.ConcFeed(1), s.ConcPrecharge(1)}
             Dim before() As Decimal = state()
 
-            Dim diam As ComboBox = s.DiamUnit
-            s.DiamUnit = Nothing
-            diam.Text = "mm"
-            s.DiamUnit = diam
-            RunHandler(s, "DiamUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Shift})
+            ChooseUnit(s, "DiamUnit", "mm", Keys.Shift)
             Assert.Equal("20", s.Diam.Text)
             Assert.Equal(before, state())
             s.TabControl.SelectedTab = s.TmbPage
@@ -73,19 +81,11 @@ Public Class SetupEditTests
             Assert.NotEqual(before, state())
             before = state()
 
-            Dim conc As ComboBox = s.ConcUnit
-            s.ConcUnit = Nothing
-            conc.Text = "kmol/m3"
-            s.ConcUnit = conc
-            RunHandler(s, "ConcUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Shift})
+            ChooseUnit(s, "ConcUnit", "kmol/m3", Keys.Shift)
             Assert.Equal("0.0005", s.Conc0A.Text)
             Assert.Equal(before, state())
 
-            Dim unit As ComboBox = s.SUnit
-            s.SUnit = Nothing
-            unit.Text = "cm/h"
-            s.SUnit = unit
-            RunHandler(s, "SUnit_SelectedIndexChanged", New KeysHeld With {.ModifierKeys = Keys.Control})
+            ChooseUnit(s, "SUnit", "cm/h", Keys.Control)
             Assert.Equal("cm/h", s.SUnit.Text)
             Assert.Equal(before, state())
         End Using
