@@ -43,29 +43,17 @@ Public Class JobTests
     ''' </summary>
     <Fact>
     Public Sub CommandLineFilesOpenAsSetupsOrAreRefused()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(dir)
-        Using first As New Jalnovia(New String() {})
-            Dim s As SmbSetup = SetupTests.NewSetup(first)
-            s.NumComp.Value = 3
-            s.CompNameC.Text = "Xylose"
-            s.DirName = dir
-            s.FileName = "good.dat"
-            Assert.Equal("", s.SaveData())
-        End Using
-        File.WriteAllText(Path.Combine(dir, "bad.dat"), "Some other file" & vbCrLf & "NumComponents = 2" & vbCrLf)
-
-        Using boxes As New Boxes("OK"),
-              main As New Jalnovia(New String() {Path.Combine(dir, "good.dat"), Path.Combine(dir, "bad.dat")})
+        Dim bad As String = Path.GetTempFileName()
+        File.WriteAllText(bad, "Some other file" & vbCrLf & "NumComponents = 2" & vbCrLf)
+        Using boxes As New Boxes("OK"), main As Jalnovia = SetupEditTests.OpenSetup(bad)
             Assert.Equal(New String() {"Illegal data format."}, boxes.Texts)
-            main.Show()
             Dim t As SmbSetup = Assert.IsType(Of SmbSetup)(Assert.Single(main.MdiChildren))
             Assert.True(t.Visible)
-            Assert.Equal("good.dat", t.FileName)
-            Assert.Equal(3, t.NumComponents)
-            Assert.Equal("Xylose", t.ComponentName(3))
+            Assert.Equal(2, t.NumComponents)
+            Assert.Equal(0.9, t.IsothermParameter1(1))
+            Assert.True(t.FluidRecycle)
         End Using
-        Directory.Delete(dir, True)
+        File.Delete(bad)
     End Sub
 
     ''' <summary>

@@ -6,9 +6,9 @@ Public Class SetupEditTests
     ''' <summary>
     ''' The main window started with a setup file on the command line: two components with Henry
     ''' constants 0.9 and 0.3, feed 1 mol/m3, column 2 cm x 100 cm, porosity 0.46, 2 columns a zone,
-    ''' flow rates I..IV 30, 50, 40, 60 cm3/min with recycle, shift 5 min. The setup is its only child.
+    ''' flow rates I..IV 30, 50, 40, 60 cm3/min with recycle, shift 5 min; the other files follow it.
     ''' </summary>
-    Friend Shared Function OpenSetup() As Jalnovia
+    Friend Shared Function OpenSetup(ParamArray others() As String) As Jalnovia
         Dim dat As String = Path.GetTempFileName()
         Dim lines As New List(Of String) From {"# Jalnovia data file", "SupportedIsotherms = Henry|Langmuir(indep.)",
             "SolidPhaseVariable = Cs", "MaxNumComponents   = 4", "NumComponents = 2"}
@@ -22,7 +22,7 @@ Public Class SetupEditTests
             "FlowRateI     = 30 cm3/min", "FlowRateII    = 50 cm3/min", "FlowRateIII   = 40 cm3/min",
             "FlowRateIV    = 60 cm3/min", "FluidRecycle  = True", "ShiftInterval = 5 min", "Memo: "})
         File.WriteAllLines(dat, lines)
-        Dim main As New Jalnovia(New String() {dat})
+        Dim main As New Jalnovia(New String() {dat}.Concat(others).ToArray())
         File.Delete(dat)
         main.Show()
         Return main
