@@ -360,7 +360,6 @@ Partial Public Class SmbSetup
                         End If
                     End If
                 End If
-                DataModified(True)
 
             Case "QE"
                 QEEquiv = Q(1) - Q(2)
@@ -383,7 +382,6 @@ Partial Public Class SmbSetup
                         If Q(4) < FluidI.Minimum Then Q(4) = FluidI.Minimum
                     End If
                 End If
-                DataModified(True)
 
             Case "QF"
                 QFEquiv = Q(3) - Q(2)
@@ -399,7 +397,6 @@ Partial Public Class SmbSetup
                     Q(4) = RoundF(Q(4) + Delta, FluidI.DecimalPlaces)
                     If Q(4) < FluidI.Minimum Then Q(4) = FluidI.Minimum
                 End If
-                DataModified(True)
 
             Case "QR"
                 QLEquiv = Q(3) - Q(4)
@@ -417,7 +414,6 @@ Partial Public Class SmbSetup
                     If Q(2) > Q(1) Then Q(1) = Q(2)
                     Q(3) = QR.Value
                 End If
-                DataModified(True)
 
 
             Case "QL"
@@ -431,7 +427,6 @@ Partial Public Class SmbSetup
                 Q(2) = RoundF(Q(2) + Delta, FluidI.DecimalPlaces)
                 Q(3) = RoundF(Q(3) + Delta, FluidI.DecimalPlaces)
                 Q(4) = RoundF(Q(4) + Delta, FluidI.DecimalPlaces)
-                DataModified(True)
         End Select
 
         ' This is set only after every early Exit Sub above, so none of those exits leaves it set.
@@ -473,6 +468,8 @@ Partial Public Class SmbSetup
         DoNotHandleEvents = False
 
         ApparatusPanel.Refresh()
+        ' After Q2velocity, so that an Auto update preview is calculated from the new flows.
+        DataModified(True)
 
     End Sub
 

@@ -33,7 +33,8 @@ Public Class TmbRunTests
     ''' <summary>
     ''' Simulation > Show & update opens a preview of the active setup. With Auto update off an edit
     ''' marks it " * Not updated *", and Show & update recalculates it and clears the mark. Once the
-    ''' preview is closed, an edit is still taken and Show & update opens a new one.
+    ''' preview is closed, an edit is still taken and Show & update opens a new one. With Auto update
+    ''' on, an external flow edit shows at once the yields that Show & update gives.
     ''' </summary>
     <Fact>
     Public Sub PreviewFollowsTheSetupAndReopensAfterClose()
@@ -62,6 +63,15 @@ Public Class TmbRunTests
             Dim p2 As TmbRes = CType(main.ActiveMdiChild, TmbRes)
             Assert.NotSame(p, p2)
             Assert.Same(s, p2.CalledFrom)
+
+            s.Activate()
+            s.AutoCalc.Checked = True
+            before = p2.YEA.Text & p2.YRA.Text
+            s.QD.Value += 10
+            Dim shown As String = p2.YEA.Text & p2.YRA.Text
+            Assert.NotEqual(before, shown)
+            main.MenuUpdateTmbPreview.PerformClick()
+            Assert.Equal(p2.YEA.Text & p2.YRA.Text, shown)
         End Using
     End Sub
 
