@@ -121,6 +121,8 @@ Partial Public Class Jalnovia
                     ErrMsg = c.SaveResults
                 Case "TmbRes"
                     ErrMsg = c.SaveResults
+                Case "SmbTab"
+                    ErrMsg = c.CalledFrom.SaveResults
             End Select
             If ErrMsg <> "" Then
                 MsgBox(ErrMsg, MsgBoxStyle.OKOnly)
@@ -141,6 +143,8 @@ Partial Public Class Jalnovia
                     ErrMsg = c.SaveResultsAs
                 Case "TmbRes"
                     ErrMsg = c.SaveResultsAs
+                Case "SmbTab"
+                    ErrMsg = c.CalledFrom.SaveResultsAs
             End Select
             If ErrMsg <> "" Then
                 MsgBox(ErrMsg, MsgBoxStyle.OKOnly)
@@ -203,11 +207,12 @@ Partial Public Class Jalnovia
     End Sub
 
     ''' <summary>
-    ''' The setup a run starts from: the active child, or the setup that a result window was
-    ''' called from.
+    ''' The setup a run starts from: the active child, or the setup that a result window, or the
+    ''' result window of a table window, was called from.
     ''' </summary>
     Private Function ActiveSetup() As SmbSetup
         Dim c As Object = Me.ActiveMdiChild
+        If c.Name = "SmbTab" Then c = c.CalledFrom
         If c.Name = "SmbSetup" Then
             Return CType(c, SmbSetup)
         End If
@@ -290,6 +295,8 @@ Partial Public Class Jalnovia
         If Not MenuSimulation.Enabled Then Exit Sub
         Dim c As Object = Me.ActiveMdiChild
         Dim s As SmbSetup
+        ' A table window was called from an SMB result window, whose CalledFrom is the setup.
+        If c.Name = "SmbTab" Then c = c.CalledFrom
         If c.Name = "SmbSetup" Then
             s = CType(c, SmbSetup)
         Else

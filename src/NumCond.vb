@@ -109,14 +109,14 @@ Public Class NumCond
     '********************************************************************
     Private Sub ChangeDivision()
         DoNotHandleEvents = True
-        ' Invalid counts are replaced by the last accepted ones held in Nx0 and Nt0.
-        If NxTxt.Text > 1 Then
+        ' Invalid or non-numeric counts are replaced by the last accepted ones held in Nx0 and Nt0.
+        If IsNumeric(NxTxt.Text) AndAlso NxTxt.Text > 1 Then
             Nx0 = NxTxt.Text
             dxTxt.Text = Approx(Length / NxTxt.Text, DispDigits)
         Else
             NxTxt.Text = Nx0
         End If
-        If NtTxt.Text > 0 Then
+        If IsNumeric(NtTxt.Text) AndAlso NtTxt.Text > 0 Then
             Nt0 = NtTxt.Text
             ' When a shift time is set, the time step divides that span instead of the end time.
             ' For example, span 100 with Nt 50 gives a time step of 2.
@@ -155,6 +155,11 @@ Public Class NumCond
     'Function:          change incremental value
     '********************************************************************
     Private Sub ChangeIncre(ByVal sender As Object)
+        ' A step that is not a positive number is replaced by the one from the current counts.
+        If Not IsNumeric(sender.Text) OrElse sender.Text <= 0 Then
+            ChangeDivision()
+            Exit Sub
+        End If
         ' This looks up the control by name, so renaming dxTxt would send its edits to the time
         ' branch.
         If sender.name = "dxTxt" Then
@@ -194,7 +199,9 @@ Public Class NumCond
         ChangeTmax()
     End Sub
     Private Sub ChangeTmax()
-        If TmaxTxt.Text > 0 Then
+        ' An end time that is not a positive number, or a time step that is not a number when Nt
+        ' follows it, restores the previous end time.
+        If IsNumeric(TmaxTxt.Text) AndAlso TmaxTxt.Text > 0 AndAlso (TShift > 0 OrElse IsNumeric(dtTxt.Text)) Then
             Tmax0 = TmaxTxt.Text
             ' When a shift time is set, Nt is tied to that span, so changing the end time leaves
             ' Nt alone.

@@ -341,13 +341,13 @@ Partial Public Class SmbSetup
                 If CDbl(Delta) = 0 Then
                     Exit Sub
                 End If
-                ' This starts from the control value, not from Q(1).
-                Q(1) = RoundF(FluidIV.Value + Delta, FluidIV.DecimalPlaces)
+                ' This starts from Q(1), since on the TMB page the controls show velocities.
+                Q(1) = RoundF(Q(1) + Delta, FluidIV.DecimalPlaces)
                 ' Without recycle the change runs on through Q(2), Q(3) and Q(4), so QE, QF and QR
                 ' stay fixed and QL takes it up. Each clamp stops the chain at the zone that hit
                 ' its limit. With recycle only Q(1) moves, so QE changes together with QD.
                 If Not Recycle.Checked Then
-                    Q(2) = RoundF(FluidIII.Value + Delta, FluidIII.DecimalPlaces)
+                    Q(2) = RoundF(Q(2) + Delta, FluidIII.DecimalPlaces)
                     If Q(2) < FluidIII.Minimum Then
                         Q(2) = FluidIII.Minimum
                     Else
@@ -369,7 +369,7 @@ Partial Public Class SmbSetup
                 End If
                 ' Lowering Q(2) by Delta raises QE. Q(3) and Q(4) then follow by the same amount
                 ' to keep QF and QR.
-                Q(2) = RoundF(FluidIII.Value - Delta, FluidIII.DecimalPlaces)
+                Q(2) = RoundF(Q(2) - Delta, FluidIII.DecimalPlaces)
                 If Q(2) < FluidIII.Minimum Then
                     Q(2) = FluidIII.Minimum
                     Q(1) = QE.Value

@@ -689,9 +689,10 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                 FigSub.HString(Format(y, "0.#"), DummyString, Brushes.Black, 34, y1, GR)
             Next 'y
         End With 'GR
+        DotPen.Dispose()
         Application.DoEvents()
         ' Before any result exists only the empty axes are drawn.
-        If (Cpro(1, 0, 0, 0) = -1) Then Exit Sub
+        If (Cpro(1, 0, 0, 0) = -1) Then GR.Dispose() : Exit Sub
         With GR
             ' MomentaryOutput on the table window chooses between the current profile Cmom and the
             ' stored per-shift profiles Cpro.
@@ -725,6 +726,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                             y1 = y2
                         Next
                     Next
+                    Pen1.Dispose()
                 Next
             Else
                 ' When the last snapshot is filled, every snapshot is drawn, the earlier ones with
@@ -760,6 +762,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                                     y1 = y2
                                 Next
                             Next
+                            Pen1.Dispose()
                         Next
                     End If
                 Next
@@ -777,6 +780,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                 ProfilePanel.Refresh()
             End If
         End With
+        GR.Dispose()
         Application.DoEvents()
     End Sub
 
@@ -883,7 +887,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
         Application.DoEvents()
         ' Column 0 of CtraExt holds the time in seconds; a -1 time ends the filled rows, and -1 in
         ' row 0 means no data yet. The curve starts at the left edge from row 0.
-        If (CtraExt(0, 0) = -1) Then Exit Sub
+        If (CtraExt(0, 0) = -1) Then GR.Dispose() : Exit Sub
         For k = 1 To NumComp
             Pen1 = New Pen(FigSub.CompColor(k, False))
             x1 = scaleC0
@@ -905,7 +909,9 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                     y1 = y2
                 End With
             Next i
+            Pen1.Dispose()
         Next k
+        GR.Dispose()
         Application.DoEvents()
     End Sub
 
@@ -1001,7 +1007,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
         End With ' Gr
         Application.DoEvents()
         ' Same row layout and -1 end marker as the extract history.
-        If (CtraRaf(0, 0) = -1) Then Exit Sub
+        If (CtraRaf(0, 0) = -1) Then GR.Dispose() : Exit Sub
         For k = 1 To NumComp
             Pen1 = New Pen(FigSub.CompColor(k, False))
             x1 = scaleC0
@@ -1023,16 +1029,19 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                     y1 = y2
                 End With
             Next i
+            Pen1.Dispose()
         Next k
+        GR.Dispose()
         Application.DoEvents()
     End Sub
 
     ''' <summary>
-    ''' Returns what SaveResults returns; an empty file name from the dialog saves nothing and
+    ''' Returns what SaveResults returns; a canceled dialog or an empty file name saves nothing and
     ''' returns an empty string.
     ''' </summary>
     Function SaveResultsAs() As String
         Dim TempString As String
+        Dim Result As DialogResult
         SaveResultsAs = ""
         TempString = DefaultFileName(DataFilePath)
         With SaveFileDialog
@@ -1044,12 +1053,12 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
             .InitialDirectory = DirName
         End With
         If (Me.ParentForm Is Nothing) Then
-            SaveFileDialog.ShowDialog(Me)
+            Result = SaveFileDialog.ShowDialog(Me)
         Else
-            SaveFileDialog.ShowDialog(Me.ParentForm)
+            Result = SaveFileDialog.ShowDialog(Me.ParentForm)
         End If
         TempString = SaveFileDialog.FileName
-        If (TempString <> "") Then
+        If (Result = DialogResult.OK AndAlso TempString <> "") Then
             ResultsDirName = System.IO.Path.GetDirectoryName(TempString)
             ResultsFileName = System.IO.Path.GetFileName(TempString)
             SaveResultsAs = SaveResults()
@@ -1072,116 +1081,116 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
             FullPath = System.IO.Path.Combine(ResultsDirName, ResultsFileName)
         End If
         Try
-            Dim sw As New System.IO.StreamWriter(FullPath)
-            sw.WriteLine(ResultsFileDescription)
-            sw.WriteLine("")
-            sw.WriteLine("DataFile =" + vbTab + DataFilePath)
-            sw.WriteLine("")
-            sw.WriteLine("Number of components =" & vbTab & NumComp)
-            sw.WriteLine("")
-            For i As Integer = 1 To NumComp
-                sw.WriteLine("Component [" + CompAlph(i) + "] =" + vbTab + CompName(i))
-                sw.WriteLine("Isotherm [" + CompAlph(i) + "] =" + vbTab + IsothermType(i))
-                sw.WriteLine("Parameter 1 [" & CompAlph(i) & "] =" & vbTab & Parameter1(i))
-                sw.WriteLine("Parameter 2 [" & CompAlph(i) & "] =" & vbTab & Parameter2(i) & vbTab & "m3/mol or m3/kg")
-                sw.WriteLine("Kfav [" & CompAlph(i) & "] = " & vbTab & aKfav(i) & vbTab & "s-1")
-                sw.WriteLine("C Feed [" & CompAlph(i) & "] =" & vbTab & CF(i) & vbTab & "mol/m3 or kg/m3")
-                sw.WriteLine("C Desorbent [" & CompAlph(i) & "] =" & vbTab & CD(i) & vbTab & "mol/m3 or kg/m3")
-                sw.WriteLine("C Precharge [" & CompAlph(i) & "] =" & vbTab & C0(i) & vbTab & "mol/m3 or kg/m3")
-            Next
-            sw.WriteLine("")
-            sw.WriteLine("Desorbent =" + vbTab + DesName)
-            sw.WriteLine("Adsorbent =" + vbTab + AdsName)
-            sw.WriteLine("Column diameter =" & vbTab & Diameter & vbTab & "m")
-            sw.WriteLine("Column length =" & vbTab & Length & vbTab & "m")
-            sw.WriteLine("Bed porosity =" & vbTab & Porosity)
-            sw.WriteLine("")
-            For i As Integer = 4 To 1 Step -1
-                sw.WriteLine("Number of columns in zone " & ZoneRoman(i) & " =" & vbTab & nCol(i))
-            Next
-            For i As Integer = 4 To 1 Step -1
-                sw.WriteLine("Flow rate in zone " & ZoneRoman(i) & " =" & vbTab & Q(i) & vbTab & "m3/s")
-            Next
-            sw.WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
-            sw.WriteLine("")
-            sw.WriteLine("Shift interval =" & vbTab & TShift & vbTab & "s")
-            sw.WriteLine("")
-            ' For Length = 0.5 m and Nx = 100 the spatial increment is 0.005 m; the temporal one
-            ' is TShift / Nt the same way.
-            sw.WriteLine("Spatial increment =" & vbTab & Length / Nx & vbTab & "m" & vbTab & Nx & " increments")
-            sw.WriteLine("Temporal increment =" & vbTab & TShift / Nt & vbTab & "s" & vbTab & Nt & " increments")
-            sw.WriteLine("")
-            sw.WriteLine("The following 'Position' is a distance from the solid inlet of zone I towards the upstream of the fluid.")
-            ' Positions are measured from the solid inlet of zone I, so the ports lie at whole
-            ' multiples of Length; internal nCol(4) is zone I.
-            sw.WriteLine("The raffinate port is located between zones I and II at Position = " & Length * nCol(4) & " m.")
-            sw.WriteLine("The feed port is located between zones II and III at Position = " & Length * (nCol(4) + nCol(3)) & " m.")
-            sw.WriteLine("The extract port is located between zones III and IV at Position = " & Length * (nCol(4) + nCol(3) + nCol(2)) & " m.")
-            sw.WriteLine("The desorbent port is located between zones IV and I at Position = " & Length * ntot & " m.")
-            sw.WriteLine("")
-            sw.WriteLine("Concentration profiles (time-averaged over a shift interval)")
-            sw.WriteLine()
-            ' Only filled snapshots are written; the first one still marked -1 ends the list.
-            For it As Integer = 0 To NtMem
-                If Cpro(1, 0, 0, it) < 0 Then
-                    Exit For
-                End If
-                sw.Write("Time =" & vbTab & Cpro(0, 0, 0, it) & vbTab & "s")
-                sw.Write(vbTab + "Position")
+            Using sw As New System.IO.StreamWriter(FullPath)
+                sw.WriteLine(ResultsFileDescription)
+                sw.WriteLine("")
+                sw.WriteLine("DataFile =" + vbTab + DataFilePath)
+                sw.WriteLine("")
+                sw.WriteLine("Number of components =" & vbTab & NumComp)
+                sw.WriteLine("")
                 For i As Integer = 1 To NumComp
-                    sw.Write(vbTab + "C [" + CompAlph(i) + "]")
-                Next
-                sw.WriteLine()
-                sw.Write(vbTab + vbTab + vbTab + "[m]")
-                For i As Integer = 1 To NumComp
-                    sw.Write(vbTab + "[mol/m3 or kg/m3]")
-                Next
-                sw.WriteLine()
-                For n As Integer = ntot To 1 Step -1
-                    For m As Integer = NxMem To 0 Step -1
-                        ' Cpro(m, n, 0, 0) is a coordinate in units of Length / Nx counted from
-                        ' the desorbent port, so subtracting it from the total bed length Length *
-                        ' ntot gives the Position described in the header.
-                        sw.Write(vbTab + vbTab + vbTab + CStr(Length * ntot - Cpro(m, n, 0, 0) * Length / Nx))
-                        For i As Integer = 1 To NumComp
-                            sw.Write(vbTab & Cpro(m, n, i, it))
-                        Next
-                        sw.WriteLine()
-                    Next
+                    sw.WriteLine("Component [" + CompAlph(i) + "] =" + vbTab + CompName(i))
+                    sw.WriteLine("Isotherm [" + CompAlph(i) + "] =" + vbTab + IsothermType(i))
+                    sw.WriteLine("Parameter 1 [" & CompAlph(i) & "] =" & vbTab & Parameter1(i))
+                    sw.WriteLine("Parameter 2 [" & CompAlph(i) & "] =" & vbTab & Parameter2(i) & vbTab & "m3/mol or m3/kg")
+                    sw.WriteLine("Kfav [" & CompAlph(i) & "] = " & vbTab & aKfav(i) & vbTab & "s-1")
+                    sw.WriteLine("C Feed [" & CompAlph(i) & "] =" & vbTab & CF(i) & vbTab & "mol/m3 or kg/m3")
+                    sw.WriteLine("C Desorbent [" & CompAlph(i) & "] =" & vbTab & CD(i) & vbTab & "mol/m3 or kg/m3")
+                    sw.WriteLine("C Precharge [" & CompAlph(i) & "] =" & vbTab & C0(i) & vbTab & "mol/m3 or kg/m3")
                 Next
                 sw.WriteLine("")
-            Next
-            sw.WriteLine("Extract concentration change over time [mol/m3 or kg/m3]")
-            sw.WriteLine("Time" + vbTab + "Concentration in extract [mol/m3 or kg/m3]")
-            sw.Write("t [s]")
-            For i As Integer = 1 To NumComp
-                sw.Write(vbTab + "CE [" + CompAlph(i) + "]")
-            Next
-            sw.WriteLine()
-            For m As Integer = 0 To CtraExt.GetUpperBound(0)
-                sw.Write(CtraExt(m, 0))
+                sw.WriteLine("Desorbent =" + vbTab + DesName)
+                sw.WriteLine("Adsorbent =" + vbTab + AdsName)
+                sw.WriteLine("Column diameter =" & vbTab & Diameter & vbTab & "m")
+                sw.WriteLine("Column length =" & vbTab & Length & vbTab & "m")
+                sw.WriteLine("Bed porosity =" & vbTab & Porosity)
+                sw.WriteLine("")
+                For i As Integer = 4 To 1 Step -1
+                    sw.WriteLine("Number of columns in zone " & ZoneRoman(i) & " =" & vbTab & nCol(i))
+                Next
+                For i As Integer = 4 To 1 Step -1
+                    sw.WriteLine("Flow rate in zone " & ZoneRoman(i) & " =" & vbTab & Q(i) & vbTab & "m3/s")
+                Next
+                sw.WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
+                sw.WriteLine("")
+                sw.WriteLine("Shift interval =" & vbTab & TShift & vbTab & "s")
+                sw.WriteLine("")
+                ' For Length = 0.5 m and Nx = 100 the spatial increment is 0.005 m; the temporal one
+                ' is TShift / Nt the same way.
+                sw.WriteLine("Spatial increment =" & vbTab & Length / Nx & vbTab & "m" & vbTab & Nx & " increments")
+                sw.WriteLine("Temporal increment =" & vbTab & TShift / Nt & vbTab & "s" & vbTab & Nt & " increments")
+                sw.WriteLine("")
+                sw.WriteLine("The following 'Position' is a distance from the solid inlet of zone I towards the upstream of the fluid.")
+                ' Positions are measured from the solid inlet of zone I, so the ports lie at whole
+                ' multiples of Length; internal nCol(4) is zone I.
+                sw.WriteLine("The raffinate port is located between zones I and II at Position = " & Length * nCol(4) & " m.")
+                sw.WriteLine("The feed port is located between zones II and III at Position = " & Length * (nCol(4) + nCol(3)) & " m.")
+                sw.WriteLine("The extract port is located between zones III and IV at Position = " & Length * (nCol(4) + nCol(3) + nCol(2)) & " m.")
+                sw.WriteLine("The desorbent port is located between zones IV and I at Position = " & Length * ntot & " m.")
+                sw.WriteLine("")
+                sw.WriteLine("Concentration profiles (time-averaged over a shift interval)")
+                sw.WriteLine()
+                ' Only filled snapshots are written; the first one still marked -1 ends the list.
+                For it As Integer = 0 To NtMem
+                    If Cpro(1, 0, 0, it) < 0 Then
+                        Exit For
+                    End If
+                    sw.Write("Time =" & vbTab & Cpro(0, 0, 0, it) & vbTab & "s")
+                    sw.Write(vbTab + "Position")
+                    For i As Integer = 1 To NumComp
+                        sw.Write(vbTab + "C [" + CompAlph(i) + "]")
+                    Next
+                    sw.WriteLine()
+                    sw.Write(vbTab + vbTab + vbTab + "[m]")
+                    For i As Integer = 1 To NumComp
+                        sw.Write(vbTab + "[mol/m3 or kg/m3]")
+                    Next
+                    sw.WriteLine()
+                    For n As Integer = ntot To 1 Step -1
+                        For m As Integer = NxMem To 0 Step -1
+                            ' Cpro(m, n, 0, 0) is a coordinate in units of Length / Nx counted from
+                            ' the desorbent port, so subtracting it from the total bed length Length *
+                            ' ntot gives the Position described in the header.
+                            sw.Write(vbTab + vbTab + vbTab + CStr(Length * ntot - Cpro(m, n, 0, 0) * Length / Nx))
+                            For i As Integer = 1 To NumComp
+                                sw.Write(vbTab & Cpro(m, n, i, it))
+                            Next
+                            sw.WriteLine()
+                        Next
+                    Next
+                    sw.WriteLine("")
+                Next
+                sw.WriteLine("Extract concentration change over time [mol/m3 or kg/m3]")
+                sw.WriteLine("Time" + vbTab + "Concentration in extract [mol/m3 or kg/m3]")
+                sw.Write("t [s]")
                 For i As Integer = 1 To NumComp
-                    sw.Write(vbTab + CStr(CtraExt(m, i)))
+                    sw.Write(vbTab + "CE [" + CompAlph(i) + "]")
                 Next
                 sw.WriteLine()
-            Next
-            sw.WriteLine("")
-            sw.WriteLine("Raffinate concentration change over time [mol/m3 or kg/m3]")
-            sw.WriteLine("Time" + vbTab + "Concentration in raffinate [mol/m3 or kg/m3]")
-            sw.Write("t [s]")
-            For i As Integer = 1 To NumComp
-                sw.Write(vbTab + "CR [" + CompAlph(i) + "]")
-            Next
-            sw.WriteLine()
-            For m As Integer = 0 To CtraRaf.GetUpperBound(0)
-                sw.Write(CtraRaf(m, 0))
+                For m As Integer = 0 To CtraExt.GetUpperBound(0)
+                    sw.Write(CtraExt(m, 0))
+                    For i As Integer = 1 To NumComp
+                        sw.Write(vbTab + CStr(CtraExt(m, i)))
+                    Next
+                    sw.WriteLine()
+                Next
+                sw.WriteLine("")
+                sw.WriteLine("Raffinate concentration change over time [mol/m3 or kg/m3]")
+                sw.WriteLine("Time" + vbTab + "Concentration in raffinate [mol/m3 or kg/m3]")
+                sw.Write("t [s]")
                 For i As Integer = 1 To NumComp
-                    sw.Write(vbTab + CStr(CtraRaf(m, i)))
+                    sw.Write(vbTab + "CR [" + CompAlph(i) + "]")
                 Next
                 sw.WriteLine()
-            Next
-            sw.WriteLine()
-            sw.Close()
+                For m As Integer = 0 To CtraRaf.GetUpperBound(0)
+                    sw.Write(CtraRaf(m, 0))
+                    For i As Integer = 1 To NumComp
+                        sw.Write(vbTab + CStr(CtraRaf(m, i)))
+                    Next
+                    sw.WriteLine()
+                Next
+                sw.WriteLine()
+            End Using
         Catch ex As Exception
             Return ex.Message
         End Try

@@ -57,12 +57,15 @@ Partial Public Class SmbSetup
                     If GammaI.Value > GammaII.Value Then GammaII.Value = GammaI.Value
                 Case "GammaII"
                     ' When GammaII drops below both neighbours, both are moved with events
-                    ' suppressed so their handlers do not re-adjust each other mid-update.
+                    ' suppressed so their handlers do not re-adjust each other mid-update. Their
+                    ' handlers then run once both are set, so their velocities follow.
                     If GammaII.Value < Math.Min(GammaI.Value, GammaIII.Value) Then
                         DoNotHandleEvents = True
                         GammaIII.Value = GammaII.Value
                         GammaI.Value = GammaII.Value
                         DoNotHandleEvents = False
+                        Gamma_ValueChanged(GammaIII, e)
+                        Gamma_ValueChanged(GammaI, e)
                     End If
                     If GammaII.Value < GammaIII.Value Then GammaIII.Value = GammaII.Value
                     If GammaII.Value < GammaI.Value Then GammaI.Value = GammaII.Value
@@ -72,6 +75,8 @@ Partial Public Class SmbSetup
                         GammaIV.Value = GammaIII.Value
                         GammaII.Value = GammaIII.Value
                         DoNotHandleEvents = False
+                        Gamma_ValueChanged(GammaIV, e)
+                        Gamma_ValueChanged(GammaII, e)
                     End If
                     If GammaIII.Value > GammaIV.Value Then GammaIV.Value = GammaIII.Value
                     If GammaIII.Value > GammaII.Value Then GammaII.Value = GammaIII.Value
@@ -235,7 +240,8 @@ Partial Public Class SmbSetup
         DummyDataPath.Text &= IO.Path.Combine(txt, DataFileName)
         ' DummyDataPath is measured while the directory is trimmed one character at a time, with
         ' "..." appended, until its width fits DataPath plus one pixel.
-        While DummyDataPath.Width > DataPath.Width + 1
+        ' Trimming stops once the directory is empty, even if the file name alone is wider.
+        While DummyDataPath.Width > DataPath.Width + 1 AndAlso txt <> ""
             If Modified Then
                 DummyDataPath.Text = "* "
             Else

@@ -83,7 +83,7 @@ Partial Public Class SmbSetup
             Case "Solid"
                 If InSmbPage Then var = "Ts" Else var = "vS"
             Case "FluidI", "FluidII", "FluidIII", "FluidIV"
-                If InSmbPage Then var = "Q" & Mid(var, 6) Else var = "v" & Mid(var, 7)
+                If InSmbPage Then var = "Q" & Mid(var, 6) Else var = "v" & Mid(var, 6)
             Case "BottomI", "BottomII", "BottomIII", "BottomIV"
                 If InSmbPage Then var = "u0" & Mid(var, 7) Else var = "v" & Mid(var, 7) & "/vS"
         End Select

@@ -339,8 +339,9 @@ Partial Public Class SmbSetup
         KfavConv = "min-1"
         ConcConv = "mol/m3"
         Dim DataLine As String
+        Dim Str As StreamReader = Nothing
         Try
-            Dim Str As StreamReader = New StreamReader(Msg)
+            Str = New StreamReader(Msg)
             DataLine = Str.ReadLine
             ' The first line must match one of the two accepted headers; otherwise nothing else is
             ' read.
@@ -493,7 +494,8 @@ Partial Public Class SmbSetup
             Str.Close()
         Catch e As Exception
             ' NewData has already run, so after a failure the form holds the defaults, overwritten
-            ' by whatever lines were read before the error.
+            ' by whatever lines were read before the error. The file is closed, not left locked.
+            If Not Str Is Nothing Then Str.Close()
             Return e.Message
         End Try
         ' Units are applied only here, after every line is read, so per-component keys may come
@@ -547,6 +549,7 @@ Partial Public Class SmbSetup
     Public Function SaveDataAs() As String
         Dim Data As String
         Dim Msg As String = ""
+        Dim Result As DialogResult
         With SaveFileDialog
             .Filter = "データファイル (*.dat)|*.dat"
             .AddExtension = True
@@ -556,14 +559,13 @@ Partial Public Class SmbSetup
             .InitialDirectory = DirName
         End With
         If ParentForm Is Nothing Then
-            SaveFileDialog.ShowDialog(Me)
+            Result = SaveFileDialog.ShowDialog(Me)
         Else
-            SaveFileDialog.ShowDialog(ParentForm)
+            Result = SaveFileDialog.ShowDialog(ParentForm)
         End If
         Data = SaveFileDialog.FileName
-        ' An empty name means the dialog was canceled, and the method then returns "" without
-        ' saving.
-        If Data <> "" Then
+        ' A canceled dialog, or an empty name, returns "" without saving.
+        If Result = DialogResult.OK AndAlso Data <> "" Then
             DirName = System.IO.Path.GetDirectoryName(Data)
             FileName = System.IO.Path.GetFileName(Data)
             Msg = SaveData()

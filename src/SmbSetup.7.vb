@@ -131,9 +131,9 @@ Partial Public Class SmbSetup
             Case "Freundlich"
                 Para1Unit(i).Rtf = Me.rtfFreundlichPara1UnitA & AUnit & Me.rtfFreundlichPara1unitB
                 Para2Unit(i).Rtf = Me.rtfFreundlichPara2Unit
-                ' The stored value is restored only when Para2 is currently zero, so a nonzero
-                ' value the user entered is kept.
-                If Para2(i).Text = 0 Then
+                ' The stored value is restored only when Para2 is currently zero, empty or not
+                ' numeric, so a nonzero value the user entered is kept.
+                If Val(Para2(i).Text) = 0 Then
                     Para2(i).Text = Para2NonZero(i)
                     Call ChangeVar(Para2(i), Para2(i).Text)
                 End If
@@ -142,7 +142,7 @@ Partial Public Class SmbSetup
             Case "Langmuir(indep.)", "Langmuir", "Langmuir[1]", "Langmuir[2]"
                 Para1Unit(i).Rtf = Me.rtfLangmuirPara1Unit
                 Para2Unit(i).Rtf = Me.rtfLangmuirPara2UnitA & AUnit & Me.rtfLangmuirPara2UnitB
-                If Para2(i).Text = 0 Then
+                If Val(Para2(i).Text) = 0 Then
                     Para2(i).Text = Para2NonZero(i)
                     Call ChangeVar(Para2(i), Para2(i).Text)
                 End If

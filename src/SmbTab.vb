@@ -221,9 +221,9 @@ Public Class SmbTab
             ctot = ctot + CR(k)
         Next
         For k = 1 To NumComp
-            ' A zero concentration skips the division, so an all-zero stream shows "100" instead
+            ' A zero stream total skips the division, so an all-zero stream shows "100" instead
             ' of dividing by a zero total.
-            If CE(k) = 0 Then
+            If ntot = 0 Then
                 PurityE(k).Text = "100"
             Else
                 y = CE(k) / ntot * 100
@@ -235,7 +235,7 @@ Public Class SmbTab
                     PurityE(k).Text = Format(y, "0.00")
                 End If
             End If
-            If CR(k) = 0 Then
+            If ctot = 0 Then
                 PurityR(k).Text = "100"
             Else
                 y = CR(k) / ctot * 100

@@ -606,15 +606,16 @@ Public Class TmbRes
         dv3v3 = v(3) - v(2)
         dv2v2 = v(1) - v(2)
         WasteMine = v(1)
+        If FluidRecycle Then WasteMine = v(1) - v(4)
         MaxConcentrationR = 0
         MaxConcentrationE = 0
         ChangePointR = 1
         ChangePointE = 1
         For Comp = 1 To NumComp
             ' Amount is what enters per component: feed flow v(3) − v(2) times CF, plus desorbent
-            ' flow v(1) times CD. Yield is outlet concentration × outlet flow / Amount. Example:
-            ' Amount 1, Cbc(1) = 0.5 and v(3) − v(4) = 1.5 give 75.00. A zero Amount shows "-" in
-            ' all four labels.
+            ' flow v(1), less the recycled v(4) with fluid recycle, times CD. Yield is outlet
+            ' concentration × outlet flow / Amount. Example: Amount 1, Cbc(1) = 0.5 and v(3) − v(4)
+            ' = 1.5 give 75.00. A zero Amount shows "-" in all four labels.
             Amount = CF(Comp) * dv3v3 + CD(Comp) * WasteMine
             If Amount = 0 Then
                 YieldR(Comp).Text = "-"
@@ -647,8 +648,8 @@ Public Class TmbRes
                     ChangePointE = Comp
                 End If
             End If
-            PurityR(ChangePointR).Font = TextFontNormal
-            PurityE(ChangePointE).Font = TextFontNormal
+            PurityR(Comp).Font = TextFontNormal
+            PurityE(Comp).Font = TextFontNormal
         Next
         ' The component with the highest raffinate or extract concentration is shown bold. If
         ' every Amount was zero, component 1 stays the leader.
@@ -778,8 +779,9 @@ Public Class TmbRes
             FigSub.HString(Format(vy, "0.#"), DummyString, Brushes.Black, 34, Yint, g)
         Next vy
         Application.DoEvents()
+        Pen2.Dispose()
         ' Axes and grid are drawn even before Calculate; curves appear only after it.
-        If Ctmb(1, 0) = -1 Then Exit Sub
+        If Ctmb(1, 0) = -1 Then g.Dispose() : Exit Sub
 
         'ここからグラフ描画の処理
         Max = Cmax(0)
@@ -809,7 +811,9 @@ Public Class TmbRes
                 px1 = px2
                 py1 = py2
             Next
+            Pen1.Dispose()
         Next
+        g.Dispose()
 
         If Max > 10 Then
             Max = 10
@@ -882,7 +886,6 @@ Public Class TmbRes
 
         Dim x As Double
         Dim y1 As Double, y2 As Double
-        Dim SrFile As IO.StreamWriter
         Dim Comp As Integer
         Dim Zone As Integer
         Dim rx As Double
@@ -891,128 +894,131 @@ Public Class TmbRes
         Dim re As Double
 
         Try
-            SrFile = New IO.StreamWriter(SrFilePath)
-            With SrFile
-                .WriteLine(ResultsFileDescription)
-                .WriteLine("")
-                .WriteLine("DataFile =" & vbTab & DataFilePath)
-                .WriteLine("")
-                .WriteLine("Number of components =" & vbTab & NumComp)
-                .WriteLine("")
-                For Comp = 1 To NumComp
-                    .WriteLine( _
-                       "Component [" & CompAlph(Comp) & "] =" & _
-                       vbTab & CompName(Comp))
-                    .WriteLine( _
-                          "C Feed [" & CompAlph(Comp) & "] =" & _
-                          vbTab & CF(Comp) & vbTab & "mol/m3 or kg/m3")
-                    .WriteLine( _
-                          "C Desorbent [" & CompAlph(Comp) & "] =" & _
-                          vbTab & CD(Comp) & vbTab & "mol/m3 or kg/m3")
-                Next
-                For Comp = 1 To NumComp
-                    For Zone = 4 To 1 Step -1
+            Using SrFile As New IO.StreamWriter(SrFilePath)
+                With SrFile
+                    .WriteLine(ResultsFileDescription)
+                    .WriteLine("")
+                    .WriteLine("DataFile =" & vbTab & DataFilePath)
+                    .WriteLine("")
+                    .WriteLine("Number of components =" & vbTab & NumComp)
+                    .WriteLine("")
+                    For Comp = 1 To NumComp
                         .WriteLine( _
-                            "alpha [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
-                             vbTab & Alpha(Zone, Comp))
-                    Next
-                Next
-                For Comp = 1 To NumComp
-                    For Zone = 4 To 1 Step -1
+                           "Component [" & CompAlph(Comp) & "] =" & _
+                           vbTab & CompName(Comp))
                         .WriteLine( _
-                            "beta [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
-                             vbTab & Beta(Zone, Comp))
+                              "C Feed [" & CompAlph(Comp) & "] =" & _
+                              vbTab & CF(Comp) & vbTab & "mol/m3 or kg/m3")
+                        .WriteLine( _
+                              "C Desorbent [" & CompAlph(Comp) & "] =" & _
+                              vbTab & CD(Comp) & vbTab & "mol/m3 or kg/m3")
                     Next
-                Next
-                .WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
-                .WriteLine("")
-                For Zone = 4 To 1 Step -1
-                    .WriteLine("Length in zone " & ZoneRoman(Zone) & " =" _
-                               & vbTab & ZoneLength(Zone) & vbTab & "m")
-                Next Zone
-                For Zone = 4 To 1 Step -1
-                    .WriteLine("Interstitial fluid velocity in zone " & ZoneRoman(Zone) & " =" _
-                               & vbTab & v(Zone) & vbTab & "m/s")
-                Next Zone
-                .WriteLine("Interstitial solid velocity = " & vbTab & vS & vbTab & "m/s")
-                .WriteLine("")
-                .WriteLine("The following 'Position' is a distance from the solid inlet of zone I towards the upstream of the fluid.")
-
-                .WriteLine("The raffinate port is located between zones I and II at Position = " _
-                      & Length(4) & " m.")
-                .WriteLine("The feed port is located between zones II and III at Position = " _
-                      & Ldown & " m.")
-                .WriteLine("The extract port is located between zones III and IV at Position = " _
-                      & Ldown + Length(2) & " m.")
-                .WriteLine("The desorbent port is located between zones IV and I at Position = " _
-                      & Ldown + Lup & " m.")
-                .WriteLine("")
-                .WriteLine("Concentration profiles")
-                .Write("Position")
-                For Comp = 1 To NumComp
-                    .Write(vbTab & "C [" & CompAlph(Comp) & "]")
-                Next
-                For Comp = 1 To NumComp
-                    .Write(vbTab & "C* [" & CompAlph(Comp) & "]")
-                Next
-                .WriteLine("")
-                .Write("[m]")
-                For Comp = 1 To NumComp
-                    .Write(vbTab & "[mol/m3 or kg/m3]")
-                Next
-                For Comp = 1 To NumComp
-                    .Write(vbTab & "[mol/m3 or kg/m3]")
-                Next
-                .WriteLine("")
-
-                rrx = 0
-                For Zone = 4 To 1 Step -1
-
-                    ' The +1% margin keeps the end point of zones 3 and 1 despite rounding in the
-                    ' Double step. The −1% margin drops the end point of zones 4 and 2, which is
-                    ' the first point of the next zone. Example: ColLength 1 and Length 1 give 10
-                    ' rows for zone 4 and 11 for zone 3.
-                    If Zone = 3 OrElse Zone = 1 Then
-                        re = 0.01 * ColLength
-                    Else
-                        re = -0.01 * ColLength
-                    End If
-
-                    For LoopLen = 0 To Length(Zone) + re Step ColLength / 10
-                        x = rrx + LoopLen
-                        rx = LoopLen / Length(Zone)
-                        .Write(x)
-                        For Comp = 1 To NumComp
-                            If Beta(Zone, Comp) = 1 Then
-                                y1 = Cbc(bc(Zone), Comp) + Alpha(Zone, Comp) * dCbc(bc(Zone), Comp) * rx
-                            Else
-                                y1 = Cbc(bc(Zone), Comp) + (Kap(Zone, Comp) ^ rx - 1) / (1 - Beta(Zone, Comp)) * dCbc(bc(Zone), Comp)
-                            End If
-                            .Write(vbTab & y1)
+                    For Comp = 1 To NumComp
+                        For Zone = 4 To 1 Step -1
+                            .WriteLine( _
+                                "alpha [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
+                                 vbTab & Alpha(Zone, Comp))
                         Next
-
-                        For Comp = 1 To NumComp
-                            If Beta(Zone, Comp) = 1 Then
-                                y2 = Cbc(bc(Zone), Comp) - (1 - Alpha(Zone, Comp) * rx) * dCbc(bc(Zone), Comp)
-                            Else
-                                y2 = Cbc(bc(Zone), Comp) - (1 - Kap(Zone, Comp) ^ rx * Beta(Zone, Comp)) / (1 - Beta(Zone, Comp)) * dCbc(bc(Zone), Comp)
-                            End If
-                            .Write(vbTab & y2)
-                        Next
-                        .WriteLine("")
-
                     Next
-                    rrx += Length(Zone)
-                Next
+                    For Comp = 1 To NumComp
+                        For Zone = 4 To 1 Step -1
+                            .WriteLine( _
+                                "beta [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
+                                 vbTab & Beta(Zone, Comp))
+                        Next
+                    Next
+                    .WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
+                    .WriteLine("")
+                    For Zone = 4 To 1 Step -1
+                        .WriteLine("Length in zone " & ZoneRoman(Zone) & " =" _
+                                   & vbTab & ZoneLength(Zone) & vbTab & "m")
+                    Next Zone
+                    For Zone = 4 To 1 Step -1
+                        .WriteLine("Interstitial fluid velocity in zone " & ZoneRoman(Zone) & " =" _
+                                   & vbTab & v(Zone) & vbTab & "m/s")
+                    Next Zone
+                    .WriteLine("Interstitial solid velocity = " & vbTab & vS & vbTab & "m/s")
+                    .WriteLine("")
+                    .WriteLine("The following 'Position' is a distance from the solid inlet of zone I towards the upstream of the fluid.")
 
-                .Close()
-            End With
+                    .WriteLine("The raffinate port is located between zones I and II at Position = " _
+                          & Length(4) & " m.")
+                    .WriteLine("The feed port is located between zones II and III at Position = " _
+                          & Ldown & " m.")
+                    .WriteLine("The extract port is located between zones III and IV at Position = " _
+                          & Ldown + Length(2) & " m.")
+                    .WriteLine("The desorbent port is located between zones IV and I at Position = " _
+                          & Ldown + Lup & " m.")
+                    .WriteLine("")
+                    .WriteLine("Concentration profiles")
+                    .Write("Position")
+                    For Comp = 1 To NumComp
+                        .Write(vbTab & "C [" & CompAlph(Comp) & "]")
+                    Next
+                    For Comp = 1 To NumComp
+                        .Write(vbTab & "C* [" & CompAlph(Comp) & "]")
+                    Next
+                    .WriteLine("")
+                    .Write("[m]")
+                    For Comp = 1 To NumComp
+                        .Write(vbTab & "[mol/m3 or kg/m3]")
+                    Next
+                    For Comp = 1 To NumComp
+                        .Write(vbTab & "[mol/m3 or kg/m3]")
+                    Next
+                    .WriteLine("")
+
+                    rrx = 0
+                    For Zone = 4 To 1 Step -1
+
+                        ' The +1% margin keeps the end point of zones 3 and 1 despite rounding in the
+                        ' Double step. The −1% margin drops the end point of zones 4 and 2, which is
+                        ' the first point of the next zone. Example: ColLength 1 and Length 1 give 10
+                        ' rows for zone 4 and 11 for zone 3.
+                        If Zone = 3 OrElse Zone = 1 Then
+                            re = 0.01 * ColLength
+                        Else
+                            re = -0.01 * ColLength
+                        End If
+
+                        For LoopLen = 0 To Length(Zone) + re Step ColLength / 10
+                            x = rrx + LoopLen
+                            rx = LoopLen / Length(Zone)
+                            .Write(x)
+                            For Comp = 1 To NumComp
+                                If Beta(Zone, Comp) = 1 Then
+                                    y1 = Cbc(bc(Zone), Comp) + Alpha(Zone, Comp) * dCbc(bc(Zone), Comp) * rx
+                                Else
+                                    y1 = Cbc(bc(Zone), Comp) + (Kap(Zone, Comp) ^ rx - 1) / (1 - Beta(Zone, Comp)) * dCbc(bc(Zone), Comp)
+                                End If
+                                .Write(vbTab & y1)
+                            Next
+
+                            For Comp = 1 To NumComp
+                                If Beta(Zone, Comp) = 1 Then
+                                    y2 = Cbc(bc(Zone), Comp) - (1 - Alpha(Zone, Comp) * rx) * dCbc(bc(Zone), Comp)
+                                Else
+                                    y2 = Cbc(bc(Zone), Comp) - (1 - Kap(Zone, Comp) ^ rx * Beta(Zone, Comp)) / (1 - Beta(Zone, Comp)) * dCbc(bc(Zone), Comp)
+                                End If
+                                .Write(vbTab & y2)
+                            Next
+                            .WriteLine("")
+
+                        Next
+                        rrx += Length(Zone)
+                    Next
+
+                    .Close()
+                End With
+            End Using
         Catch e As Exception
             ' Errors come back as message text; an empty return means the file was written.
             Return e.Message
         End Try
-        ' The title shows the file name only after a successful save.
+        ' The title shows the file name only after a successful save. A stale mark stays, and
+        ' clearing it restores the file name.
         Me.Text = FileName
+        If Not Newest Then TitleText = "" : Newest = False
         Return ""
     End Function
 

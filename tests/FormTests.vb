@@ -1,4 +1,5 @@
 Imports System.Globalization
+Imports System.Reflection
 Imports System.Threading
 
 Public Class FormTests
@@ -30,6 +31,19 @@ Public Class FormTests
             f.Tmax = 300
             Assert.Equal(25, f.Nt)
             Assert.Equal(300D, f.Tmax)
+            ' Text typed in a box that is not a count, a positive step or an end time is replaced
+            ' when the box is left.
+            Dim leave = Sub(handler As String, box As TextBox, text As String)
+                            box.Text = text
+                            GetType(NumCond).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {box, EventArgs.Empty})
+                        End Sub
+            leave("NTxt_Leave", f.NxTxt, "four")
+            Assert.Equal(4, f.Nx)
+            leave("dTxt_Leave", f.dtTxt, "0")
+            Assert.Equal(25, f.Nt)
+            Assert.Equal(4.0, CDbl(f.dtTxt.Text))
+            leave("TmaxTxt_Leave", f.TmaxTxt, "end")
+            Assert.Equal(300D, f.Tmax)
         End Using
     End Sub
 
@@ -48,12 +62,12 @@ Public Class FormTests
                 Dim cr() As Double = {300, 0.4, 4.4, 0, 0, 0, 0}
                 t.Display(ce, cr)
                 Assert.EndsWith("t = 0010.000 min (t/Ts = 2)", t.Text)
-                ' Purity: share of the stream's total, "100" for an absent component.
+                ' Purity: share of the stream's total, none for an absent component.
                 Assert.Equal("100.0", t.PEA.Text)
-                Assert.Equal("100", t.PEB.Text)
+                Assert.Equal("0.00", t.PEB.Text)
                 Assert.Equal("8.33", t.PRA.Text)                ' 0.4 / 4.8
                 Assert.Equal("91.67", t.PRB.Text)               ' 4.4 / 4.8
-                Assert.Equal("100", t.PRC.Text)
+                Assert.Equal("0.00", t.PRC.Text)
                 ' Yield: outflow (C * lambda of the stream) over supply.
                 Assert.Equal("90.00", t.YEA.Text)               ' 1.2 * 1.5 / 2
                 Assert.Equal("10.00", t.YRA.Text)               ' 0.4 * 0.5 / 2

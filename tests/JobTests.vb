@@ -116,6 +116,43 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
+    ''' While an SMB run shows its table window, the Simulation menu opened from that table follows
+    ''' the setup behind the run, and Simulation > Kfav - Continuous moving bed model runs it.
+    ''' </summary>
+    <Fact>
+    Public Sub SimulationMenuFromTheTableDuringARunUsesItsSetup()
+        Using boxes As New Boxes("OK"), main As New Jalnovia(New String() {})
+            Dim s As SmbSetup = SetupTests.NewSetup(main)
+            main.MenuSMB.PerformClick()
+            Dim r As SmbRes = CType(main.ActiveMdiChild, SmbRes)
+            r.Quality.SelectedIndex = 0
+            Dim failure As Exception = Nothing
+            Dim t As TmbRes = Nothing
+            Dim during As New Timer With {.Interval = 100}
+            AddHandler during.Tick,
+                Sub()
+                    Dim table As SmbTab = main.MdiChildren.OfType(Of SmbTab)().FirstOrDefault()
+                    If table Is Nothing Then Exit Sub
+                    during.Stop()
+                    Try
+                        table.Activate()
+                        GetType(MenuItem).GetMethod("OnPopup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.MenuSimulation, {EventArgs.Empty})
+                        main.MenuTMB.PerformClick()
+                        t = CType(main.ActiveMdiChild, TmbRes)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                End Sub
+            during.Start()
+            r.StartCalc()
+            during.Dispose()
+            Assert.Null(failure)
+            Assert.Same(s, t.CalledFrom)
+            Assert.Equal({"Completed."}, boxes.Texts)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' File > Close on an unchanged setup closes it without asking. On a changed setup File > Close
     ''' and File > Exit ask "Save change?", and answering Cancel keeps the setup and the program open.
     ''' </summary>

@@ -41,7 +41,7 @@ Public Class SetupEditTests
     End Sub
 
     ''' <summary>Runs a private handler of the setup as its event would.</summary>
-    Private Shared Sub RunHandler(s As SmbSetup, name As String, sender As Object)
+    Friend Shared Sub RunHandler(s As SmbSetup, name As String, sender As Object)
         GetType(SmbSetup).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(s, {sender, EventArgs.Empty})
     End Sub
 
@@ -109,6 +109,31 @@ Public Class SetupEditTests
             RunHandler(s, "Qex_ValueChanged", s.QE)             ' QE.Leave
             Assert.Equal(25D, s.QE.Value)
             Assert.Equal({70D, 45D, 55D, 35D}, {s.FluidIV.Value, s.FluidIII.Value, s.FluidII.Value, s.FluidI.Value})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' In the beta view a ratio lowered below both neighbours pulls them down with it, and their
+    ''' zone velocities follow, so the view shown again from the velocities keeps all three. An
+    ''' isotherm chosen over an emptied second parameter puts a positive one back.
+    ''' </summary>
+    <Fact>
+    Public Sub RatiosAndIsothermsKeepTheSetupWhole()
+        Using main As Jalnovia = OpenSetup()
+            Dim s As SmbSetup = CType(main.MdiChildren(0), SmbSetup)
+            s.TabControl.SelectedTab = s.AlphaBetaPage
+            s.BetaMode.Checked = True
+            Dim low As Decimal = Math.Min(s.GammaI.Value, s.GammaIII.Value) / 2
+            s.GammaII.Value = low
+            s.AlphaMode.Checked = True
+            s.BetaMode.Checked = True
+            Assert.Equal({low, low, low}, {s.GammaI.Value, s.GammaII.Value, s.GammaIII.Value})
+
+            s.SupportedIsotherms = "Henry|Freundlich|Langmuir(indep.)"
+            s.IsothermA.Text = "Langmuir(indep.)"
+            s.Para2A.Text = ""
+            s.IsothermA.Text = "Freundlich"
+            Assert.True(Val(s.Para2A.Text) > 0, s.Para2A.Text)
         End Using
     End Sub
 

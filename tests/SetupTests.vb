@@ -43,6 +43,26 @@ Public Class SetupTests
             Assert.Equal(s.FlowRate(1), t.FlowRate(1))
             Assert.Equal(s.ShiftInterval, t.ShiftInterval)
             Assert.StartsWith("first run", t.MemoText)
+            ' A name wider than the path bar is shown whole once no folder is left to trim.
+            Dim longName As String = StrDup(150, "a") & ".dat"
+            t.FileName = longName
+            Assert.EndsWith(longName, t.DataPath.Text)
+
+            ' File > Save As canceled in its dialog saves nothing and keeps the setup's place.
+            Dim canceler As New Timer With {.Interval = 100}
+            AddHandler canceler.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms
+                        Dim cancel As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(c) c.Text = "Cancel")
+                        If Not cancel Is Nothing Then cancel.PerformClick() : Exit For
+                    Next
+                End Sub
+            canceler.Start()
+            s.Activate()
+            main.MenuSaveAs.PerformClick()
+            canceler.Dispose()
+            Assert.Equal(dir, s.DirName)
+            Assert.False(File.Exists("a.dat"))
 
             File.WriteAllText(Path.Combine(dir, "b.dat"), "Some other file" & vbCrLf & "NumComponents = 2" & vbCrLf)
             t.FileName = "b.dat"

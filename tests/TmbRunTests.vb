@@ -3,7 +3,8 @@ Public Class TmbRunTests
     ''' <summary>
     ''' Simulation > Kfav - Continuous moving bed model on a new setup with fluid recycle: the
     ''' closed-form model conserves mass, and the more strongly held component leaves with the
-    ''' extract. A second run after a flow rate change gives other results.
+    ''' extract. A second run after a flow rate change, with desorbent carrying some A, gives other
+    ''' results and still conserves mass.
     ''' </summary>
     <Fact>
     Public Sub TmbRunFromSetupConservesMassAndSeparates()
@@ -23,10 +24,13 @@ Public Class TmbRunTests
             s.Activate()
             s.TabControl.SelectedTab = s.SmbPage
             s.FluidII.Value += 1
+            s.ConcDA.Text = "0.5"
+            SetupEditTests.RunHandler(s, "Var_Leave", s.ConcDA)
             main.MenuTMB.PerformClick()
             Dim t2 As TmbRes = CType(main.ActiveMdiChild, TmbRes)
             Assert.NotSame(t, t2)
             Assert.NotEqual(before, t2.YEA.Text & t2.YRB.Text)
+            Assert.InRange(Val(t2.YEA.Text) + Val(t2.YRA.Text), 99.0, 101.0)
         End Using
     End Sub
 
