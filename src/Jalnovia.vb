@@ -105,6 +105,9 @@ Partial Public Class Jalnovia
         Dim ErrMsg As String
         Dim t As Object
         If Not c Is Nothing Then
+            ' A preview stands for the setup that opened it, as in CheckWindow; its results are
+            ' not saved.
+            If c.Name = "TmbRes" AndAlso c.NeedNotice Then c = c.CalledFrom
             t = c.Name
             ' An unknown name leaves ErrMsg as Nothing, which VB compares equal to "", so no box
             ' appears.
@@ -135,6 +138,8 @@ Partial Public Class Jalnovia
         Dim ErrMsg As String
         Dim t As Object
         If Not c Is Nothing Then
+            ' As in Save, a preview stands for its setup.
+            If c.Name = "TmbRes" AndAlso c.NeedNotice Then c = c.CalledFrom
             t = c.Name
             Select Case t
                 Case "SmbSetup"

@@ -38,7 +38,8 @@ Public Class TmbRunTests
     ''' Simulation > Show & update opens a preview of the active setup. With Auto update off an edit
     ''' marks it " * Not updated *", and Show & update recalculates it and clears the mark. Once the
     ''' preview is closed, an edit is still taken and Show & update opens a new one. With Auto update
-    ''' on, an external flow edit shows at once the yields that Show & update gives.
+    ''' on, an external flow edit shows at once the yields that Show & update gives. Saving while the
+    ''' preview is active saves the setup.
     ''' </summary>
     <Fact>
     Public Sub PreviewFollowsTheSetupAndReopensAfterClose()
@@ -76,6 +77,17 @@ Public Class TmbRunTests
             Assert.NotEqual(before, shown)
             main.MenuUpdateTmbPreview.PerformClick()
             Assert.Equal(p2.YEA.Text & p2.YRA.Text, shown)
+
+            ' File > Save on the active preview saves the setup it stands for.
+            Dim dir As String = IO.Path.GetTempPath()
+            s.DirName = dir
+            s.FileName = IO.Path.GetRandomFileName() & ".dat"
+            p2.Activate()
+            main.Refresh()
+            main.MenuSave.PerformClick()
+            Assert.False(s.DataChanged)
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, s.FileName)))
+            IO.File.Delete(IO.Path.Combine(dir, s.FileName))
         End Using
     End Sub
 
