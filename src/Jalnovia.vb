@@ -298,16 +298,7 @@ Partial Public Class Jalnovia
         ' Enabled is False only after NoWindowsAvailable, so past this line an active child is
         ' expected.
         If Not MenuSimulation.Enabled Then Exit Sub
-        Dim c As Object = Me.ActiveMdiChild
-        Dim s As SmbSetup
-        ' A table window was called from an SMB result window, whose CalledFrom is the setup.
-        If c.Name = "SmbTab" Then c = c.CalledFrom
-        If c.Name = "SmbSetup" Then
-            s = CType(c, SmbSetup)
-        Else
-            s = CType(c.CalledFrom, SmbSetup)
-        End If
-        MenuAutoTmbPreview.Checked = s.AutoCalc.Checked
+        MenuAutoTmbPreview.Checked = ActiveSetup().AutoCalc.Checked
     End Sub
 
     Private Sub Menu_Update(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFile.Popup, MyBase.GotFocus
