@@ -192,15 +192,7 @@ Partial Public Class Jalnovia
     End Sub
 
     Private Sub MenuUpdateTmbPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuUpdateTmbPreview.Click
-        Dim c As Object = Me.ActiveMdiChild
-        Dim s As SmbSetup
-        If c.Name = "SmbSetup" Then
-            s = CType(c, SmbSetup)
-        Else
-            ' Any child other than a setup must expose CalledFrom holding an SmbSetup.
-            s = CType(c.CalledFrom, SmbSetup)
-        End If
-        s.ShowTmbPreview()
+        ActiveSetup().ShowTmbPreview()
     End Sub
 
     Private Sub MenuTMB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuTMB.Click
