@@ -88,7 +88,7 @@ Public Class TmbRes
         Dim Index As Integer
         Dim Obj As Object
 
-        ' Channel 1: positive
+        ' Yield rows
         Index = 1
         ' Tag holds the 1-based component number, and the colours come from FigSub.CompColor for
         ' the same number.
@@ -110,7 +110,7 @@ Public Class TmbRes
             YieldE.Add(Obj)
         Next
 
-        ' Channel 2: Negative
+        ' Purity rows
         Index = 1
         For Each Obj In New Object() {CompLbl2A, CompLbl2B, CompLbl2C, _
                                       CompLbl2D, CompLbl2E, CompLbl2F}
@@ -364,14 +364,14 @@ Public Class TmbRes
     ''' </summary>
     Private Sub SimulationBoundaries(ByRef Cbc(,) As Double, ByRef dCbc(,) As Double)
         Dim Comp As Integer
-        Dim Zone As Integer
+        Dim Row As Integer
         Dim d1 As Double
         For Comp = 1 To NumComp
             Dim AA(11), BB(11), CC(11), DD(11) As Double
             Dim AA2(11), BB2(11), CC2(11), UU(11) As Double
 
-            For Zone = 1 To 11
-                AA(Zone) = 1
+            For Row = 1 To 11
+                AA(Row) = 1
             Next
             ' Zone coefficients enter in the order 4, 3, 2, 1, matching boundaries 0 to 5. Rows 5
             ' and 6 carry the feed port and row 11 the desorbent port.
@@ -387,15 +387,15 @@ Public Class TmbRes
             BB(7) = Eta(2, Comp)
             BB(9) = Eta(1, Comp)
 
-            For Zone = 1 To 10
-                CC(Zone) = -1
+            For Row = 1 To 10
+                CC(Row) = -1
             Next
             CC(5) = -v(2) / v(3)
 
-            For Zone = 0 To 11
-                AA2(Zone) = AA(Zone)
-                BB2(Zone) = BB(Zone)
-                CC2(Zone) = CC(Zone)
+            For Row = 0 To 11
+                AA2(Row) = AA(Row)
+                BB2(Row) = BB(Row)
+                CC2(Row) = CC(Row)
             Next
 
             DD(5) = (1 - v(2) / v(3)) * CF(Comp)
@@ -412,8 +412,8 @@ Public Class TmbRes
             End If
             ' The first call uses the feed and desorbent terms in DD. The second uses UU, the
             ' response to a unit DD(0), and works on its own coefficient copies AA2, BB2 and CC2.
-            Trid.ca(AA, BB, CC, DD, 11)
-            Trid.ca(AA2, BB2, CC2, UU, 11)
+            Trid.Solve(AA, BB, CC, DD, 11)
+            Trid.Solve(AA2, BB2, CC2, UU, 11)
             If FluidRecycle Then
                 d1 = 1 - v(4) / v(1)
             Else
@@ -424,10 +424,10 @@ Public Class TmbRes
             ' solution plus DD(0) times the second, and this line chooses DD(0) so that the
             ' closing relation between DD(0), DD(1) and DD(11) holds.
             DD(0) = (d1 * CD(Comp) + DD(1) - DD(11)) / (d1 - UU(1) + UU(11))
-            For Zone = 1 To 11
+            For Row = 1 To 11
                 ' Superposition: the final value is DD + UU·DD(0). This works only because the
                 ' system is linear in DD(0).
-                DD(Zone) = DD(Zone) + UU(Zone) * DD(0)
+                DD(Row) = DD(Row) + UU(Row) * DD(0)
             Next
 
             ' Even DD entries are the concentrations Cbc and odd entries the gradients dCbc, for
@@ -457,8 +457,8 @@ Public Class TmbRes
         Dim z2 As Double
         Dim z3 As Double
         Dim PositionE As Integer
-        Dim ChangePointR As Integer
-        Dim ChangePointE As Integer
+        Dim LeadCompR As Integer
+        Dim LeadCompE As Integer
         Dim dz1 As Double
         Dim dz2 As Double
         Dim MaxConcentrationR As Double
@@ -466,10 +466,10 @@ Public Class TmbRes
 
         Dim CirculatedAmountRaff As Double  ' ラフィネートポートより流出する成分量
         Dim CirculatedAmountExt As Double   ' エクストラクトポートより流出する成分量
-        Dim WasteMine As Double
-        Dim dv2v2 As Double
-        Dim dv3v3 As Double
-        Dim vSv1 As Double
+        Dim DesorbentFlow As Double
+        Dim ExtractFlow As Double
+        Dim FeedFlow As Double
+        Dim RaffinateFlow As Double
         Dim Amount As Double
 
         ' Ctmb(1, 0) = −1 marks "no profile yet", and DrawTmbProFigure stops after the axes while
@@ -495,7 +495,7 @@ Public Class TmbRes
         '   （式[5.30],[5.31]）
         '
         For Comp = 1 To NumComp
-            For Zone = 1 To 4
+            For Zone = 1 To Nzone
                 ' Kap = exp(α(1 − β)) and Eta = (Kap − 1)/(1 − β). At β = 1 both would divide by
                 ' zero, so their limits 1 and α are used instead. Example: α = 2, β = 0.5 gives
                 ' Kap = e ≈ 2.718 and Eta ≈ 3.437.
@@ -515,30 +515,30 @@ Public Class TmbRes
         ReDim Ctmb(MaxMemLoc, NumComp)
 
         ' ・TMBモデルの計算：
-        Dim ChangePoint As Integer = 80 * Ldown / (Ldown + Lup)
+        Dim ChangePoint As Integer = (MaxMemLoc - 1) * Ldown / (Ldown + Lup)
         ' ChangePoint splits the 81 intervals by length. Points 0..ChangePoint cover Ldown (zones
-        ' 4 and 3) in steps of dL_Tmb, and points ChangePoint+1..81 cover Lup (zones 2 and 1) in
-        ' steps of dL_Sma. Example: Ldown = Lup gives ChangePoint 40, with dL_Tmb = Ldown/40 and
-        ' dL_Sma = Lup/40. Ldown and Lup must both be large enough that ChangePoint lies between 1
+        ' 4 and 3) in steps of dLdown, and points ChangePoint+1..81 cover Lup (zones 2 and 1) in
+        ' steps of dLup. Example: Ldown = Lup gives ChangePoint 40, with dLdown = Ldown/40 and
+        ' dLup = Lup/40. Ldown and Lup must both be large enough that ChangePoint lies between 1
         ' and 79.
-        Dim dL_Tmb As Double = Ldown / ChangePoint
-        Dim dL_Sma As Double = Lup / (MaxMemLoc - ChangePoint - 1)
-        ' IVQ4m1 is the last point inside zone 4, and PositionE the last point inside zone 2.
-        Dim IVQ4m1 As Integer = Int(Length(4) / dL_Tmb)
+        Dim dLdown As Double = Ldown / ChangePoint
+        Dim dLup As Double = Lup / (MaxMemLoc - ChangePoint - 1)
+        ' LastInZone4 is the last point inside zone 4, and PositionE the last point inside zone 2.
+        Dim LastInZone4 As Integer = Int(Length(4) / dLdown)
 
-        PositionE = ChangePoint + 1 + Int(Length(2) / dL_Sma)
-        dz1 = dL_Tmb / Length(4)
+        PositionE = ChangePoint + 1 + Int(Length(2) / dLup)
+        dz1 = dLdown / Length(4)
         z1 = -Length(4) / Length(3)
-        dz2 = dL_Tmb / Length(3)
-        x1 = dL_Sma / Length(2)
+        dz2 = dLdown / Length(3)
+        x1 = dLup / Length(2)
         z2 = -Length(2) / Length(1)
-        z3 = dL_Sma / Length(1)
+        z3 = dLup / Length(1)
 
         ' z runs from 0 to 1 over each zone as (position − zone start)/zone length. The profile is
         ' Cbc + (Kap^z − 1)/(1 − β)·dCbc, or its limit Cbc + α·z·dCbc at β = 1.
-        For Mem = 0 To IVQ4m1
+        For Mem = 0 To LastInZone4
             z = Mem * dz1
-            Ctmb(Mem, 0) = Mem * dL_Tmb
+            Ctmb(Mem, 0) = Mem * dLdown
             For Comp = 1 To NumComp
                 If Beta(4, Comp) <> 1 Then
                     Ctmb(Mem, Comp) = Cbc(0, Comp) + _
@@ -550,10 +550,10 @@ Public Class TmbRes
                 End If
             Next
         Next
-        For Mem = IVQ4m1 + 1 To ChangePoint
+        For Mem = LastInZone4 + 1 To ChangePoint
             ' Here z = (position − Length(4))/Length(3), zero where zone 3 starts.
             z = Mem * dz2 + z1
-            Ctmb(Mem, 0) = Mem * dL_Tmb
+            Ctmb(Mem, 0) = Mem * dLdown
             For Comp = 1 To NumComp
                 If Beta(3, Comp) <> 1 Then
                     Ctmb(Mem, Comp) = Cbc(1, Comp) + _
@@ -569,7 +569,7 @@ Public Class TmbRes
         ' port is drawn as a vertical step.
         For Mem = ChangePoint + 1 To PositionE
             z = (Mem - ChangePoint - 1) * x1
-            Ctmb(Mem, 0) = Ldown + (Mem - ChangePoint - 1) * dL_Sma
+            Ctmb(Mem, 0) = Ldown + (Mem - ChangePoint - 1) * dLup
             For Comp = 1 To NumComp
                 If Beta(2, Comp) <> 1 Then
                     Ctmb(Mem, Comp) = Cbc(3, Comp) + _
@@ -583,7 +583,7 @@ Public Class TmbRes
         For Mem = PositionE + 1 To MaxMemLoc
             ' Here z = (position − Ldown − Length(2))/Length(1).
             z = (Mem - ChangePoint - 1) * z3 + z2
-            Ctmb(Mem, 0) = Ldown + (Mem - ChangePoint - 1) * dL_Sma
+            Ctmb(Mem, 0) = Ldown + (Mem - ChangePoint - 1) * dLup
             For Comp = 1 To NumComp
                 If Beta(1, Comp) <> 1 Then
                     Ctmb(Mem, Comp) = Cbc(4, Comp) + _
@@ -601,33 +601,33 @@ Public Class TmbRes
             CirculatedAmountRaff += Cbc(1, Comp)
             CirculatedAmountExt += Cbc(4, Comp)
         Next
-        vSv1 = v(3) - v(4)
+        RaffinateFlow = v(3) - v(4)
 
-        dv3v3 = v(3) - v(2)
-        dv2v2 = v(1) - v(2)
-        WasteMine = v(1)
-        If FluidRecycle Then WasteMine = v(1) - v(4)
+        FeedFlow = v(3) - v(2)
+        ExtractFlow = v(1) - v(2)
+        DesorbentFlow = v(1)
+        If FluidRecycle Then DesorbentFlow = v(1) - v(4)
         MaxConcentrationR = 0
         MaxConcentrationE = 0
-        ChangePointR = 1
-        ChangePointE = 1
+        LeadCompR = 1
+        LeadCompE = 1
         For Comp = 1 To NumComp
             ' Amount is what enters per component: feed flow v(3) − v(2) times CF, plus desorbent
             ' flow v(1), less the recycled v(4) with fluid recycle, times CD. Yield is outlet
             ' concentration × outlet flow / Amount. Example: Amount 1, Cbc(1) = 0.5 and v(3) − v(4)
             ' = 1.5 give 75.00. A zero Amount shows "-" in all four labels.
-            Amount = CF(Comp) * dv3v3 + CD(Comp) * WasteMine
+            Amount = CF(Comp) * FeedFlow + CD(Comp) * DesorbentFlow
             If Amount = 0 Then
                 YieldR(Comp).Text = "-"
                 YieldE(Comp).Text = "-"
                 PurityR(Comp).Text = "-"
                 PurityE(Comp).Text = "-"
             Else
-                YieldR(Comp).Text = Format(Cbc(1, Comp) * vSv1 / Amount * 100, "0.00")
-                YieldE(Comp).Text = Format(Cbc(4, Comp) * dv2v2 / Amount * 100, "0.00")
+                YieldR(Comp).Text = Format(Cbc(1, Comp) * RaffinateFlow / Amount * 100, "0.00")
+                YieldE(Comp).Text = Format(Cbc(4, Comp) * ExtractFlow / Amount * 100, "0.00")
 
                 ' Whichever outlet takes the larger share of this component is shown bold.
-                If Cbc(1, Comp) * vSv1 / Amount > Cbc(4, Comp) * dv2v2 / Amount Then
+                If Cbc(1, Comp) * RaffinateFlow / Amount > Cbc(4, Comp) * ExtractFlow / Amount Then
                     YieldR(Comp).Font = TextFontBold
                     YieldE(Comp).Font = TextFontNormal
                 Else
@@ -641,11 +641,11 @@ Public Class TmbRes
                 PurityE(Comp).Text = Format(Cbc(4, Comp) / CirculatedAmountExt * 100, "0.00")
                 If Cbc(1, Comp) > MaxConcentrationR Then
                     MaxConcentrationR = Cbc(1, Comp)
-                    ChangePointR = Comp
+                    LeadCompR = Comp
                 End If
                 If Cbc(4, Comp) > MaxConcentrationE Then
                     MaxConcentrationE = Cbc(4, Comp)
-                    ChangePointE = Comp
+                    LeadCompE = Comp
                 End If
             End If
             PurityR(Comp).Font = TextFontNormal
@@ -653,8 +653,8 @@ Public Class TmbRes
         Next
         ' The component with the highest raffinate or extract concentration is shown bold. If
         ' every Amount was zero, component 1 stays the leader.
-        PurityR(ChangePointR).Font = TextFontBold
-        PurityE(ChangePointE).Font = TextFontBold
+        PurityR(LeadCompR).Font = TextFontBold
+        PurityE(LeadCompE).Font = TextFontBold
         Refresh()
     End Sub
 
@@ -669,11 +669,11 @@ Public Class TmbRes
 
         Static LeftEdge As Integer
         Static Width As Integer
-        Static RightEdge As Integer
+        Static CenterX As Integer
         Static Height As Integer
         Static UpperEdge As Integer
-        Static Length As Integer
-        Static NegLength As Integer
+        Static FrameHeight As Integer
+        Static NegFrameHeight As Integer
         Static UpperMiddle As Integer
         Static OriginX As Integer
         Static OriginY As Integer
@@ -681,35 +681,35 @@ Public Class TmbRes
 
         LeftEdge = 46
         Width = ProfilePanel.Width - 60
-        RightEdge = LeftEdge + Width \ 2
+        CenterX = LeftEdge + Width \ 2
         Height = ProfilePanel.Height
         UpperEdge = 8
-        Length = Height - 48
-        NegLength = 0 - Length
-        UpperMiddle = UpperEdge + Length \ 2
+        FrameHeight = Height - 48
+        NegFrameHeight = 0 - FrameHeight
+        UpperMiddle = UpperEdge + FrameHeight \ 2
         Static White As New SolidBrush(Color.White)
         OriginX = LeftEdge
-        OriginY = UpperEdge + Length
+        OriginY = UpperEdge + FrameHeight
 
-        Dim Bar As Integer
+        Dim Comp As Integer
         Dim px1, py1, px2, py2 As Integer
-        Dim PDateInt As Integer
+        Dim Mem As Integer
         Dim Pen1 As Pen
         Dim tX0, tX1, tdX As Single
         Dim tY0, tY1, tdY As Single
-        Dim fvMvx, fvMvy As Single
+        Dim ScaleX, ScaleY As Single
         Dim SX, LPx, LY, LPy, vx, vy, vx2, vy2 As Single
         Dim YLower, YUpper As Single
         Dim StrX As String
         Dim Xint As Integer
         Dim Yint As Integer
 
-        Frame = New Rectangle(LeftEdge, UpperEdge, Width, Length)
+        Frame = New Rectangle(LeftEdge, UpperEdge, Width, FrameHeight)
 
         tX0 = 0     ' 表示範囲の下限
         tX1 = CSng(TotalLength)    ' 表示範囲の上限
         tdX = tX1 - tX0        ' 表示幅
-        fvMvx = Width / tdX
+        ScaleX = Width / tdX
 
         ' 目盛線のピッチ
         LPx = CSng(ColLength)
@@ -719,12 +719,12 @@ Public Class TmbRes
         tY1 = CSng(Cmax(0))
         tdY = tY1 - tY0
         ' Y方向の縮尺
-        fvMvy = NegLength / tdY
+        ScaleY = NegFrameHeight / tdY
         LY = CSng(ComSub.Approx(tY1 * 0.1F, 1))
         LPy = LY * 5
         ' YLower and YUpper are the data values at the panel's bottom and top edges.
-        YLower = tY0 + (Height - OriginY) / fvMvy
-        YUpper = tY0 + (0 - OriginY) / fvMvy
+        YLower = tY0 + (Height - OriginY) / ScaleY
+        YUpper = tY0 + (0 - OriginY) / ScaleY
         vx2 = CSng(0.01 * SX)
         vy2 = CSng(0.01 * LY)
 
@@ -735,7 +735,7 @@ Public Class TmbRes
         g.DrawRectangle(Pens.Black, Frame)
 
         DummyString.Font = NormalFont
-        FigSub.HString("Position", DummyString, Brushes.Black, RightEdge, OriginY + 24, g)
+        FigSub.HString("Position", DummyString, Brushes.Black, CenterX, OriginY + 24, g)
 
         FigSub.VString("C/C   [-]", DummyString, Brushes.Black, 12, UpperMiddle, g)
 
@@ -743,13 +743,13 @@ Public Class TmbRes
         FigSub.VString("F", DummyString, Brushes.Black, 16, UpperMiddle, g)
 
         For vx = tX0 To tX1 + vx2 Step SX
-            Xint = CInt(OriginX + (vx - tX0) * fvMvx)
+            Xint = CInt(OriginX + (vx - tX0) * ScaleX)
             g.DrawLine(Pens.Black, Xint, OriginY, Xint, OriginY - 5)
-            g.DrawLine(Pens.Black, Xint, OriginY + NegLength, Xint, OriginY + NegLength + 5)
+            g.DrawLine(Pens.Black, Xint, OriginY + NegFrameHeight, Xint, OriginY + NegFrameHeight + 5)
         Next vx
 
         For vy = tY0 To tY1 + vy2 Step LY
-            Yint = CInt(OriginY + (vy - tY0) * fvMvy)
+            Yint = CInt(OriginY + (vy - tY0) * ScaleY)
             g.DrawLine(Pens.Black, OriginX, Yint, OriginX + 5, Yint)
             g.DrawLine(Pens.Black, OriginX + Width, Yint, OriginX + Width - 5, Yint)
         Next vy
@@ -759,7 +759,7 @@ Public Class TmbRes
         Pen2.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
         DummyString.Font = NormalFont
         For vx = tX0 To tX1 + vx2 Step LPx
-            Xint = CInt(OriginX + (vx - tX0) * fvMvx)
+            Xint = CInt(OriginX + (vx - tX0) * ScaleX)
             ' ColLabel is read from the right, so index 0 sits at x = TotalLength. Only ticks
             ' carrying a port label get a dotted line, and never at the frame edges.
             StrX = ColLabel(CInt((TotalLength - vx) / ColLength))
@@ -767,7 +767,7 @@ Public Class TmbRes
             If StrX <> "" Then
                 If vx > tX0 Then
                     If vx < tX1 Then
-                        g.DrawLine(Pen2, Xint, OriginY, Xint, OriginY + NegLength)
+                        g.DrawLine(Pen2, Xint, OriginY, Xint, OriginY + NegFrameHeight)
                     End If
                 End If
             End If
@@ -775,7 +775,7 @@ Public Class TmbRes
 
         ' Y values are labelled on every fifth tick.
         For vy = tY0 To tY1 + vy2 Step LPy
-            Yint = CInt(OriginY + (vy - tY0) * fvMvy)
+            Yint = CInt(OriginY + (vy - tY0) * ScaleY)
             FigSub.HString(Format(vy, "0.#"), DummyString, Brushes.Black, 34, Yint, g)
         Next vy
         Application.DoEvents()
@@ -785,19 +785,19 @@ Public Class TmbRes
 
         'ここからグラフ描画の処理
         Max = Cmax(0)
-        For Bar = 1 To NumComp
-            Pen1 = New Pen(FigSub.CompColor(Bar, False))
+        For Comp = 1 To NumComp
+            Pen1 = New Pen(FigSub.CompColor(Comp, False))
             '線の始点
-            vy = CSng(Ctmb(0, Bar) / Cmax(Bar))
+            vy = CSng(Ctmb(0, Comp) / Cmax(Comp))
             px1 = OriginX
-            py1 = CInt(OriginY + (vy - tY0) * fvMvy)
-            For PDateInt = 0 To MaxMemLoc
-                vy = CSng(Ctmb(PDateInt, Bar) / Cmax(Bar))
+            py1 = CInt(OriginY + (vy - tY0) * ScaleY)
+            For Mem = 0 To MaxMemLoc
+                vy = CSng(Ctmb(Mem, Comp) / Cmax(Comp))
                 ' Max collects the largest scaled value. It starts at Cmax(0), so the axis can
                 ' only grow during one drawing.
                 If vy > Max Then Max = vy
-                vx = CSng(Ctmb(PDateInt, 0))
-                px2 = CInt(OriginX + (vx - tX0) * fvMvx)
+                vx = CSng(Ctmb(Mem, 0))
+                px2 = CInt(OriginX + (vx - tX0) * ScaleX)
                 ' Points outside the visible y range are clamped to the panel's bottom or top
                 ' edge.
                 If vy < YLower Then
@@ -805,7 +805,7 @@ Public Class TmbRes
                 ElseIf vy > YUpper Then
                     py2 = 0
                 Else
-                    py2 = CInt(OriginY + (vy - tY0) * fvMvy)
+                    py2 = CInt(OriginY + (vy - tY0) * ScaleY)
                 End If
                 g.DrawLine(Pen1, px1, py1, px2, py2)
                 px1 = px2
@@ -835,11 +835,11 @@ Public Class TmbRes
     ''' Returns "" on success or on cancel, otherwise the error text from SaveResults.
     ''' </summary>
     Public Function SaveResultsAs() As String
-        Dim Filter As String
+        Dim ErrorText As String
         Dim DefaultFile As String
         Dim Result As DialogResult
 
-        Filter = ""
+        ErrorText = ""
         DefaultFile = DefaultFileName(DataFilePath)
 
         With SaveFileDialog
@@ -866,9 +866,9 @@ Public Class TmbRes
         If DefaultFile <> "" Then
             ResultsDirName = IO.Path.GetDirectoryName(DefaultFile)
             ResultsFileName = IO.Path.GetFileName(DefaultFile)
-            Filter = SaveResults()
+            ErrorText = SaveResults()
         End If
-        Return Filter
+        Return ErrorText
     End Function
 
     Public Function SaveResults() As String
@@ -914,14 +914,14 @@ Public Class TmbRes
                               vbTab & CD(Comp) & vbTab & "mol/m3 or kg/m3")
                     Next
                     For Comp = 1 To NumComp
-                        For Zone = 4 To 1 Step -1
+                        For Zone = Nzone To 1 Step -1
                             .WriteLine( _
                                 "alpha [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
                                  vbTab & Alpha(Zone, Comp))
                         Next
                     Next
                     For Comp = 1 To NumComp
-                        For Zone = 4 To 1 Step -1
+                        For Zone = Nzone To 1 Step -1
                             .WriteLine( _
                                 "beta [" & CompAlph(Comp) & "," & ZoneRoman(Zone) & "] =" & _
                                  vbTab & Beta(Zone, Comp))
@@ -929,11 +929,11 @@ Public Class TmbRes
                     Next
                     .WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
                     .WriteLine("")
-                    For Zone = 4 To 1 Step -1
+                    For Zone = Nzone To 1 Step -1
                         .WriteLine("Length in zone " & ZoneRoman(Zone) & " =" _
                                    & vbTab & ZoneLength(Zone) & vbTab & "m")
                     Next Zone
-                    For Zone = 4 To 1 Step -1
+                    For Zone = Nzone To 1 Step -1
                         .WriteLine("Interstitial fluid velocity in zone " & ZoneRoman(Zone) & " =" _
                                    & vbTab & v(Zone) & vbTab & "m/s")
                     Next Zone
@@ -969,7 +969,7 @@ Public Class TmbRes
                     .WriteLine("")
 
                     rrx = 0
-                    For Zone = 4 To 1 Step -1
+                    For Zone = Nzone To 1 Step -1
 
                         ' The +1% margin keeps the end point of zones 3 and 1 despite rounding in the
                         ' Double step. The −1% margin drops the end point of zones 4 and 2, which is

@@ -2,12 +2,11 @@ Module Trid
     ''' <summary>
     ''' Thomas algorithm over rows 0 to n; overwrites B and C and leaves the solution in D.
     ''' </summary>
-    Public Sub ca(ByRef A() As Double, ByRef B() As Double, _
-                  ByRef C() As Double, ByRef D() As Double, ByRef n As Integer)
-        Dim k1, k, k2 As Integer
+    Public Sub Solve(ByRef A() As Double, ByRef B() As Double, _
+                     ByRef C() As Double, ByRef D() As Double, ByRef n As Integer)
+        Dim k, k2 As Integer
 
-        k1 = 0
-        For k = k1 To n - 1
+        For k = 0 To n - 1
             ' No pivoting: a zero B(k) gives Infinity or NaN, not an exception.
             C(k) = C(k) / B(k)
             D(k) = D(k) / B(k)
