@@ -1,6 +1,6 @@
 ''' <summary>
-''' Second part of KfavSmbCol: the finite-difference time stepping of the intermittent moving bed
-''' on the grid and the coefficients prepared by SetPara1L.
+''' The finite-difference time stepping of the intermittent moving bed on the grid and the
+''' coefficients prepared by SetPara1L.
 ''' </summary>
 Partial Module KfavSmbCol
 

@@ -16,7 +16,7 @@ Partial Module KfavSmbCol
     ''' Arrays are indexed from 1 by component and zone; index 0 is unused, hence the empty first
     ''' entry of CompAlph.
     ''' </summary>
-    Const MaxNc As Integer = 6 ' (6)
+    Const MaxNc As Integer = 6
     Const nZone As Integer = 4
     Dim CompAlph() As String = {"", "A", "B", "C", "D", "E", "F"}
 

@@ -41,7 +41,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
     ''' concentrations.
     ''' </summary>
     Private CtraExt(24, 1), CtraRaf(24, 1) As Double
-    Private Cmax(1), lambda(4) As Double
+    Private Cmax(1), lambda(nZone) As Double
     Private dx, dt As Double
     Public Tmax As Double
     Private Tmax0 As Double
@@ -61,22 +61,22 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
     Dim DataFilePath As String
     ' プロジェクトファイルのパス
     Dim NumComp As Integer '成分の数
-    Dim CompName(6) As String '成分名
-    Dim IsothermType(6) As String '吸着等温式
-    Dim Parameter1(6) As Double '吸着等温式の1つめのパラメータ
-    Dim Parameter2(6) As Double '吸着等温式の2つめのパラメータ
-    Dim aKfav(6) As Double '物質移動係数(Kfav)
-    Dim CF(6) As Double 'フィード濃度
-    Dim CD(6) As Double 'デソーベント濃度
-    Dim C0(6) As Double '充填濃度
+    Dim CompName(MaxNumComp) As String '成分名
+    Dim IsothermType(MaxNumComp) As String '吸着等温式
+    Dim Parameter1(MaxNumComp) As Double '吸着等温式の1つめのパラメータ
+    Dim Parameter2(MaxNumComp) As Double '吸着等温式の2つめのパラメータ
+    Dim aKfav(MaxNumComp) As Double '物質移動係数(Kfav)
+    Dim CF(MaxNumComp) As Double 'フィード濃度
+    Dim CD(MaxNumComp) As Double 'デソーベント濃度
+    Dim C0(MaxNumComp) As Double '充填濃度
     Dim AdsName As String '吸着剤の名称
     Dim DesName As String 'デソーベントの名称
     Dim Diameter As Double 'カラム直径（m）
     Dim Length As Double 'カラム長（m）
     Dim Porosity As Double 'カラム空隙率
-    Dim nCol(4) As Integer 'ゾーンごとのカラム数
+    Dim nCol(nZone) As Integer 'ゾーンごとのカラム数
     Dim ntot As Integer 'カラム総数
-    Dim Q(4) As Double 'ゾーンごとの流量（m3/s)
+    Dim Q(nZone) As Double 'ゾーンごとの流量（m3/s)
     Dim TShift As Double 'デバイスシフト（s)
     Dim Modified As Integer = -1
     Public FluidRecycle As Boolean 'フルイド・リサイクル
@@ -593,9 +593,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
             End If
             If Cmax(i) = 0 Then Cmax(i) = 1
         Next
-        Dim InitialDir As String = ""
-        Dim Title As String = Me.Text
-        KfavSmbCol.StartSmbCalc(InitialDir, Title, NumComp, IsothermType, Parameter1, _
+        KfavSmbCol.StartSmbCalc("", Me.Text, NumComp, IsothermType, Parameter1, _
                    Parameter2, aKfav, lambda, FluidRecycle, Porosity, nCol, _
                    Length, TShift, Tmax, Nx, Nt, _
                    NxMem, NtMem, C0, CD, CF, Cmom, Cpro, CtraExt, CtraRaf, Me, tabConc)
@@ -610,7 +608,7 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
         Dim GR As Graphics = ProfilePanel.CreateGraphics
         Static cLeft, cWidth, cCenter, pHeight, rTop, rHeight, rNeg, rCenter, scaleC0, scaleR0 As Integer
         Static rectFG As Rectangle
-        Static RafExist, LastOne As Boolean
+        Static AllSnapshotsFilled, LastOne As Boolean
         Dim x1, y1, x2, y2, k, n, m, it, col As Integer
         Dim x, y As Single
         Dim xLow, xHigh, xRange, dxpix, dxTick, dxLabel, xEps As Single
@@ -732,14 +730,14 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                 ' When the last snapshot is filled, every snapshot is drawn, the earlier ones with
                 ' CompColor's second argument True. Otherwise only the newest filled snapshot is
                 ' drawn.
-                RafExist = Cpro(1, 0, 0, NtMem) >= 0
+                AllSnapshotsFilled = Cpro(1, 0, 0, NtMem) >= 0
                 YMax = Cmax(0)
                 For it = 0 To NtMem
                     If (Cpro(1, 0, 0, it) < 0) Then Exit For
                     LastOne = (it = NtMem) OrElse (Cpro(1, 0, 0, it + 1) < 0)
-                    If (LastOne OrElse RafExist) Then
+                    If (LastOne OrElse AllSnapshotsFilled) Then
                         For k = 1 To NumComp
-                            Pen1 = New Pen(FigSub.CompColor(k, RafExist And it < NtMem))
+                            Pen1 = New Pen(FigSub.CompColor(k, AllSnapshotsFilled And it < NtMem))
                             y = Cpro(0, 1, k, it) / Cmax(k)
                             x1 = scaleC0 + cWidth
                             y1 = scaleR0 + (y - yLow) * dypix
@@ -1105,10 +1103,10 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
                 sw.WriteLine("Column length =" & vbTab & Length & vbTab & "m")
                 sw.WriteLine("Bed porosity =" & vbTab & Porosity)
                 sw.WriteLine("")
-                For i As Integer = 4 To 1 Step -1
+                For i As Integer = nZone To 1 Step -1
                     sw.WriteLine("Number of columns in zone " & ZoneRoman(i) & " =" & vbTab & nCol(i))
                 Next
-                For i As Integer = 4 To 1 Step -1
+                For i As Integer = nZone To 1 Step -1
                     sw.WriteLine("Flow rate in zone " & ZoneRoman(i) & " =" & vbTab & Q(i) & vbTab & "m3/s")
                 Next
                 sw.WriteLine("Fluid recycle =" & vbTab & FluidRecycle)
@@ -1228,9 +1226,9 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
     ''' </summary>
     Private Sub SetQualityList(ByVal Nx As Integer, ByVal Nt As Integer)
         Quality.Items.Clear()
-        Quality.Items.Add("Coarse (" & NxMin * 1 & "x" & NtMin * 1 & ")")
-        Quality.Items.Add("Medium (" & NxMin * 2 & "x" & NtMin * 2 & ")")
-        Quality.Items.Add("Fine (" & NxMin * 4 & "x" & NtMin * 4 & ")")
+        Quality.Items.Add("Coarse (" & NxMin * CoefCoarse & "x" & NtMin * CoefCoarse & ")")
+        Quality.Items.Add("Medium (" & NxMin * CoefMedium & "x" & NtMin * CoefMedium & ")")
+        Quality.Items.Add("Fine (" & NxMin * CoefFine & "x" & NtMin * CoefFine & ")")
         If (Nx = 0 Or Nt = 0) Then
             Quality.Items.Add("User...")
         Else
@@ -1246,14 +1244,14 @@ Public Class SmbRes : Inherits System.Windows.Forms.Form
         If (DoNotHandleEvents) Then Exit Sub
         Select Case Quality.SelectedIndex
             Case 0
-                Nt = NtMin * 1
-                Nx = NxMin * 1
+                Nt = NtMin * CoefCoarse
+                Nx = NxMin * CoefCoarse
             Case 1
-                Nt = NtMin * 2
-                Nx = NxMin * 2
+                Nt = NtMin * CoefMedium
+                Nx = NxMin * CoefMedium
             Case 2
-                Nt = NtMin * 4
-                Nx = NxMin * 4
+                Nt = NtMin * CoefFine
+                Nx = NxMin * CoefFine
             Case 3
                 Dim old_Nt As Integer
                 With New NumCond()
