@@ -1,5 +1,5 @@
 ''' <summary>
-''' Collections of common subrotines
+''' Collections of common subroutines
 ''' </summary>
 Module ComSub
 

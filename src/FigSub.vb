@@ -1,8 +1,8 @@
 Imports System.Drawing.Drawing2D
-Imports Microsoft.Win32 'Registory
+Imports Microsoft.Win32 'Registry
 
 ''' <summary>
-''' Collection of drawing subrotines
+''' Collection of drawing subroutines
 ''' </summary>
 Module FigSub
 

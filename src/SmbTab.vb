@@ -9,15 +9,15 @@ Public Class SmbTab
 
     Private TabTitle As String
     Private Const MaxNumComp As Integer = 6
-    Private NumComp As Integer = 6
+    Private NumComp As Integer = MaxNumComp
     Public lambdaE As Double
     Public lambdaR As Double
     Public lambdaD As Double
     Public lambdaF As Double
 
     'Stores the current concentrations at the various locations
-    Private CD(MaxNumComp) As Double 'in feed 
-    Private CF(MaxNumComp) As Double 'in solvent
+    Private CD(MaxNumComp) As Double 'in solvent
+    Private CF(MaxNumComp) As Double 'in feed
     Private C0(MaxNumComp) As Double 'in raffinate
     Private C1(MaxNumComp) As Double 'in extract
 
@@ -165,13 +165,13 @@ Public Class SmbTab
         End Set
     End Property
 
-    Private Sub OutputTab_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SmbTab_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keeps the designer title as the base, so later title updates replace the suffix instead
         ' of adding to it.
         TabTitle = Me.Text
     End Sub
 
-    Private Sub OutputTab_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
+    Private Sub SmbTab_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
         ' CalledFrom must be set, with a RelocateTable method, before the window first moves.
         CalledFrom.RelocateTable(Me.Left, Me.Top)
     End Sub
@@ -197,9 +197,9 @@ Public Class SmbTab
 
     Public Sub Display(ByRef CE() As Double, ByRef CR() As Double)
         Dim supply As Double
-        Static ntot As Double
-        Static y As Double
-        Static ctot As Double
+        Static CEtot As Double
+        Static pur As Double
+        Static CRtot As Double
         Static yld As Double
         Static k As Integer
 
@@ -214,35 +214,35 @@ Public Class SmbTab
         Next
 
         'Purity
-        ntot = 0
-        ctot = 0
+        CEtot = 0
+        CRtot = 0
         For k = 1 To NumComp
-            ntot = ntot + CE(k)
-            ctot = ctot + CR(k)
+            CEtot = CEtot + CE(k)
+            CRtot = CRtot + CR(k)
         Next
         For k = 1 To NumComp
             ' A zero stream total skips the division, so an all-zero stream shows "100" instead
             ' of dividing by a zero total.
-            If ntot = 0 Then
+            If CEtot = 0 Then
                 PurityE(k).Text = "100"
             Else
-                y = CE(k) / ntot * 100
+                pur = CE(k) / CEtot * 100
                 ' One decimal at or above 100 keeps the text as short as below it, e.g. "100.0"
                 ' against "99.57".
-                If y >= 100 Then
-                    PurityE(k).Text = Format(y, "0.0")
+                If pur >= 100 Then
+                    PurityE(k).Text = Format(pur, "0.0")
                 Else
-                    PurityE(k).Text = Format(y, "0.00")
+                    PurityE(k).Text = Format(pur, "0.00")
                 End If
             End If
-            If ctot = 0 Then
+            If CRtot = 0 Then
                 PurityR(k).Text = "100"
             Else
-                y = CR(k) / ctot * 100
-                If y >= 100 Then
-                    PurityR(k).Text = Format(y, "0.0")
+                pur = CR(k) / CRtot * 100
+                If pur >= 100 Then
+                    PurityR(k).Text = Format(pur, "0.0")
                 Else
-                    PurityR(k).Text = Format(y, "0.00")
+                    PurityR(k).Text = Format(pur, "0.00")
                 End If
             End If
         Next
