@@ -40,7 +40,7 @@ Partial Public Class SmbSetup
                 CompName4(i).backColor = Color.FromArgb(224, 224, 224)
                 Parameter(i).ForeColor = Color.Black
                 Parameter(i).backColor = Color.FromArgb(224, 224, 224)
-                For j = 1 To 4
+                For j = 1 To nZone
                     p(j, i).BackColor = Color.FromArgb(224, 224, 224)
                 Next j
             Else
@@ -65,7 +65,7 @@ Partial Public Class SmbSetup
                 CompName4(i).BackColor = SystemColors.Control
                 Parameter(i).ForeColor = Color.Gray
                 Parameter(i).BackColor = SystemColors.Control
-                For j = 1 To 4
+                For j = 1 To nZone
                     p(j, i).BackColor = SystemColors.Control
                 Next j
             End If
@@ -154,9 +154,9 @@ Partial Public Class SmbSetup
     Private Sub SetIsothermList()
         Dim i As Integer
         Dim j As Integer
-        Dim HFR As Boolean
-        Dim LFR As Boolean
-        Dim LR As Boolean
+        Dim HasHenry As Boolean
+        Dim HasFreundlich As Boolean
+        Dim HasLangmuir As Boolean
         Dim LSecPart As String
         Dim LFirstPart As String
 
@@ -165,11 +165,11 @@ Partial Public Class SmbSetup
         For i = 0 To UBound(Isotherms)
             Select Case Isotherms(i)
                 Case "Henry"
-                    HFR = True
+                    HasHenry = True
                 Case "Freundlich"
-                    LFR = True
+                    HasFreundlich = True
                 Case "Langmuir", "Langmuir(indep.)", "Langmuir[1]", "Langmuir[2]"
-                    LR = True
+                    HasLangmuir = True
             End Select
         Next i
 
@@ -179,12 +179,12 @@ Partial Public Class SmbSetup
         ' current values, so they only grow. For example, Henry plus Freundlich under "Cs" gives
         ' widPara1Unit = max(15, 77) = 77 and widPara2Unit = 15.
         If StrComp(SolidPhaseVar, "Cs") = 0 Then
-            If HFR Then
+            If HasHenry Then
                 LFirstPart &= "\i K\dn6 i\i0\up0 "
                 widPara1Unit = Math.Max(widPara1Unit, 15)
                 widPara2Unit = Math.Max(widPara2Unit, 15)
             End If
-            If LR Then
+            If HasLangmuir Then
                 ' " , " is added only between entries, never before the first one.
                 If StrComp(LFirstPart, "") <> 0 Then LFirstPart &= " , "
                 LFirstPart &= "\i\f1 r\f0\i0\dn6\fs16 p" & _qmi & _ai & "\i0\up0 "
@@ -192,7 +192,7 @@ Partial Public Class SmbSetup
                 widPara1Unit = Math.Max(widPara1Unit, 15)
                 widPara2Unit = Math.Max(widPara2Unit, 33)
             End If
-            If LFR Then
+            If HasFreundlich Then
                 If StrComp(LFirstPart, "") <> 0 Then LFirstPart &= " , "
                 LFirstPart &= "\i\f1 r\f0\i0\dn6\fs16 p\i\up0 k\dn6 i\i0\up0 "
                 If StrComp(LSecPart, "") <> 0 Then LSecPart &= " , "
@@ -201,19 +201,19 @@ Partial Public Class SmbSetup
                 widPara2Unit = Math.Max(widPara2Unit, 15)
             End If
         Else
-            If HFR Then
+            If HasHenry Then
                 LFirstPart &= "\i H\dn6 i\i0\up0 "
                 widPara1Unit = Math.Max(widPara1Unit, 36)
                 widPara2Unit = Math.Max(widPara2Unit, 15)
             End If
-            If LR Then
+            If HasLangmuir Then
                 If StrComp(LFirstPart, "") <> 0 Then LFirstPart &= " , "
                 LFirstPart &= _qmi & _ai & "\i0\up0 "
                 LSecPart &= "\i a\dn6 i\i0\up0 "
                 widPara1Unit = Math.Max(widPara1Unit, 38)
                 widPara2Unit = Math.Max(widPara2Unit, 33)
             End If
-            If LFR Then
+            If HasFreundlich Then
                 If StrComp(LFirstPart, "") <> 0 Then LFirstPart &= " , "
                 LFirstPart &= "\i k\dn6 i\i0\up0 "
                 If StrComp(LSecPart, "") <> 0 Then LSecPart &= " , "

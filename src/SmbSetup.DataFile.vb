@@ -58,12 +58,12 @@ Partial Public Class SmbSetup
         End Get
     End Property
 
-    Public ReadOnly Property ColsInZone(ByVal iCol As Integer) As Integer
+    Public ReadOnly Property ColsInZone(ByVal iZone As Integer) As Integer
         Get
             ' Out-of-range zone numbers give -1 rather than an exception, so callers have to test
             ' for it.
-            If (1 <= iCol AndAlso iCol <= 4) Then
-                Return n(iCol)
+            If (1 <= iZone AndAlso iZone <= nZone) Then
+                Return n(iZone)
             Else
                 Return -1
             End If
@@ -213,8 +213,7 @@ Partial Public Class SmbSetup
 
         ' Only a form without an MDI parent asks whether to save.
         If MdiParent Is Nothing AndAlso Modified Then
-            Dim Msg As String = "Save change?"
-            If MsgBox(Msg, MsgBoxStyle.YesNo Or _
+            If MsgBox("Save change?", MsgBoxStyle.YesNo Or _
                           MsgBoxStyle.Question, Text) = MsgBoxResult.Yes Then
                 SaveDataAs()
             End If
@@ -264,7 +263,7 @@ Partial Public Class SmbSetup
         Next
         'Isotherm Model
         SetIsothermList()
-        'Aav Unit
+        'Kfav Unit
         KfavUnit.Text = "min-1"
         'Concentration Unit
         ConcUnit.Text = "mol/m3"
@@ -300,7 +299,7 @@ Partial Public Class SmbSetup
     End Function
 
     Public Function LoadData() As String
-        Dim Msg As String
+        Dim PathName As String
         'Cyclic Process for Jalnovia
         Dim QConv As String
         Dim KfavConv, ConcConv As String
@@ -319,38 +318,38 @@ Partial Public Class SmbSetup
             Else
                 OpenFileDialog.ShowDialog(ParentForm)
             End If
-            Msg = OpenFileDialog.FileName
+            PathName = OpenFileDialog.FileName
         Else
             ' The path is built before NewData runs, because NewData blanks DataDirName and
             ' DataFileName.
-            Msg = System.IO.Path.Combine(DataDirName, DataFileName)
+            PathName = System.IO.Path.Combine(DataDirName, DataFileName)
             NewData()
         End If
         ' A canceled dialog leaves the name empty; the form keeps the NewData defaults.
-        If Msg = "" Then
+        If PathName = "" Then
             Return "Open file dialog canceled."
         End If
 
-        DirName = System.IO.Path.GetDirectoryName(Msg)
-        FileName = System.IO.Path.GetFileName(Msg)
+        DirName = System.IO.Path.GetDirectoryName(PathName)
+        FileName = System.IO.Path.GetFileName(PathName)
 
         'Assume one file is equivalent to one system.
         QConv = "cm3/min"
         KfavConv = "min-1"
         ConcConv = "mol/m3"
         Dim DataLine As String
-        Dim Str As StreamReader = Nothing
+        Dim Reader As StreamReader = Nothing
         Try
-            Str = New StreamReader(Msg)
-            DataLine = Str.ReadLine
+            Reader = New StreamReader(PathName)
+            DataLine = Reader.ReadLine
             ' The first line must match one of the two accepted headers; otherwise nothing else is
             ' read.
             If DataLine <> DataFileDescription And DataLine <> DataFileDescription0 Then
-                Str.Close()
+                Reader.Close()
                 Return "Illegal data format."
             End If
             Do
-                DataLine = Str.ReadLine
+                DataLine = Reader.ReadLine
                 ' Comparing a String with Nothing is also true for "", so a blank line ends the
                 ' parameter section just like end of file. The rest of the file then becomes the
                 ' memo.
@@ -490,12 +489,12 @@ Partial Public Class SmbSetup
                     End Select
                 End If
             Loop
-            MemoBox.Text = Str.ReadToEnd
-            Str.Close()
+            MemoBox.Text = Reader.ReadToEnd
+            Reader.Close()
         Catch e As Exception
             ' NewData has already run, so after a failure the form holds the defaults, overwritten
             ' by whatever lines were read before the error. The file is closed, not left locked.
-            If Not Str Is Nothing Then Str.Close()
+            If Not Reader Is Nothing Then Reader.Close()
             Return e.Message
         End Try
         ' Units are applied only here, after every line is read, so per-component keys may come
@@ -547,7 +546,7 @@ Partial Public Class SmbSetup
     End Function
 
     Public Function SaveDataAs() As String
-        Dim Data As String
+        Dim PathName As String
         Dim Msg As String = ""
         Dim Result As DialogResult
         With SaveFileDialog
@@ -563,11 +562,11 @@ Partial Public Class SmbSetup
         Else
             Result = SaveFileDialog.ShowDialog(ParentForm)
         End If
-        Data = SaveFileDialog.FileName
+        PathName = SaveFileDialog.FileName
         ' A canceled dialog, or an empty name, returns "" without saving.
-        If Result = DialogResult.OK AndAlso Data <> "" Then
-            DirName = System.IO.Path.GetDirectoryName(Data)
-            FileName = System.IO.Path.GetFileName(Data)
+        If Result = DialogResult.OK AndAlso PathName <> "" Then
+            DirName = System.IO.Path.GetDirectoryName(PathName)
+            FileName = System.IO.Path.GetFileName(PathName)
             Msg = SaveData()
         End If
         Return (Msg)

@@ -10,13 +10,13 @@ Partial Public Class SmbSetup
         ' The layout is skipped while minimized so it is not computed from the minimized size.
         If Me.WindowState = FormWindowState.Minimized Then Exit Sub
 
-        Dim GrpBHeight, GrpBTop, ExternalTop, InternalTop, BottomTop, LblTop, BoxTop, Delta, DoubleD, TripleD As Integer
+        Dim GrpBHeight, GrpBTop, ExternalTop, InternalTop, BottomTop, LblTop, BoxTop, Delta, BoxWidth, BoxStep As Integer
         Dim GrpBDelta As Integer
         Dim GrpBKorr As Single
 
-        ' Width is the room beyond a 400-pixel base. Delta spreads it over 3, 9 or 7 shares per
-        ' row, and below 400 pixels it turns negative and shrinks the controls.
-        Dim Width As Integer = FlowRatePanel.Width - 400
+        ' SpareWidth is the room beyond a 400-pixel base. Delta spreads it over 3, 9 or 7 shares
+        ' per row, and below 400 pixels it turns negative and shrinks the controls.
+        Dim SpareWidth As Integer = FlowRatePanel.Width - 400
         ' Everything scales from a 235-pixel design height. At 470 pixels GrpBKorr is 2, the boxes
         ' are 76 high and they start at 4, 88, 312 and 392.
         GrpBKorr = FlowRatePanel.Height / 235
@@ -30,7 +30,7 @@ Partial Public Class SmbSetup
         ExternalTop = CInt(GrpBKorr * 44)
         InternalTop = CInt(GrpBKorr * 156)
         BottomTop = CInt(GrpBKorr * 196)
-        Delta = Width \ 3
+        Delta = SpareWidth \ 3
         SolidPhaseBox.Top = GrpBTop
         SolidPhaseBox.Height = GrpBHeight
         SolidPhaseBox.Width = 228 + 2 * Delta
@@ -55,33 +55,33 @@ Partial Public Class SmbSetup
         ExternalBox.Height = GrpBHeight
         ExternalBox.Width = FlowRatePanel.Width - 8
 
-        Delta = Width \ 9
-        DoubleD = 64 + Delta
-        ' Boxes step by TripleD and are DoubleD wide. That leaves 12 + Delta pixels before the
+        Delta = SpareWidth \ 9
+        BoxWidth = 64 + Delta
+        ' Boxes step by BoxStep and are BoxWidth wide. That leaves 12 + Delta pixels before the
         ' next box for its label, which is right-aligned 1 pixel to its left.
-        TripleD = 76 + Delta * 2
+        BoxStep = 76 + Delta * 2
 
         QLLbl.Top = LblTop
         QL.Top = BoxTop
-        QL.Width = DoubleD
+        QL.Width = BoxWidth
         QR.Top = BoxTop
-        QR.Left = QL.Left + TripleD
-        QR.Width = DoubleD
+        QR.Left = QL.Left + BoxStep
+        QR.Width = BoxWidth
         QRLbl.Top = LblTop
         QRLbl.Left = QR.Left - QRLbl.Width - 1
         QF.Top = BoxTop
-        QF.Left = QR.Left + TripleD
-        QF.Width = DoubleD
+        QF.Left = QR.Left + BoxStep
+        QF.Width = BoxWidth
         QFLbl.Top = LblTop
         QFLbl.Left = QF.Left - QFLbl.Width - 1
         QE.Top = BoxTop
-        QE.Left = QF.Left + TripleD
-        QE.Width = DoubleD
+        QE.Left = QF.Left + BoxStep
+        QE.Width = BoxWidth
         QELbl.Top = LblTop
         QELbl.Left = QE.Left - QELbl.Width - 1
         QD.Top = BoxTop
-        QD.Left = QE.Left + TripleD
-        QD.Width = DoubleD
+        QD.Left = QE.Left + BoxStep
+        QD.Width = BoxWidth
         QDLbl.Top = LblTop
         QDLbl.Left = QD.Left - QDLbl.Width - 1
 
@@ -90,26 +90,26 @@ Partial Public Class SmbSetup
         InternalBox.Height = GrpBHeight
         InternalBox.Width = FlowRatePanel.Width - 8
 
-        Delta = Width \ 7
-        DoubleD = 64 + Delta
-        TripleD = 78 + Delta * 2
+        Delta = SpareWidth \ 7
+        BoxWidth = 64 + Delta
+        BoxStep = 78 + Delta * 2
 
         FluidILbl.Top = LblTop
         FluidI.Top = BoxTop
-        FluidI.Width = DoubleD
+        FluidI.Width = BoxWidth
         FluidII.Top = BoxTop
-        FluidII.Left = FluidI.Left + TripleD
-        FluidII.Width = DoubleD
+        FluidII.Left = FluidI.Left + BoxStep
+        FluidII.Width = BoxWidth
         FluidIILbl.Top = LblTop
         FluidIILbl.Left = FluidII.Left - FluidIILbl.Width - 1
         FluidIII.Top = BoxTop
-        FluidIII.Left = FluidII.Left + TripleD
-        FluidIII.Width = DoubleD
+        FluidIII.Left = FluidII.Left + BoxStep
+        FluidIII.Width = BoxWidth
         FluidIIILbl.Top = LblTop
         FluidIIILbl.Left = FluidIII.Left - FluidIIILbl.Width - 1
         FluidIV.Top = BoxTop
-        FluidIV.Left = FluidIII.Left + TripleD
-        FluidIV.Width = DoubleD
+        FluidIV.Left = FluidIII.Left + BoxStep
+        FluidIV.Width = BoxWidth
         FluidIVLbl.Top = LblTop
         FluidIVLbl.Left = FluidIV.Left - FluidIVLbl.Width - 1
         FluUnit.Left = FluidIV.Left + FluidIV.Width + 2
@@ -120,21 +120,21 @@ Partial Public Class SmbSetup
         BottomBox.Width = InternalBox.Width
         BottomILbl.Top = LblTop
         BottomI.Top = BoxTop
-        BottomI.Width = DoubleD
+        BottomI.Width = BoxWidth
         BottomII.Top = BoxTop
         ' The bottom row reuses the Fluid columns so each bottom box sits under its zone.
         BottomII.Left = FluidII.Left
-        BottomII.Width = DoubleD
+        BottomII.Width = BoxWidth
         BottomIILbl.Top = LblTop
         BottomIILbl.Left = FluidIILbl.Left
         BottomIII.Top = BoxTop
         BottomIII.Left = FluidIII.Left
-        BottomIII.Width = DoubleD
+        BottomIII.Width = BoxWidth
         BottomIIILbl.Top = LblTop
         BottomIIILbl.Left = FluidIIILbl.Left
         BottomIV.Top = BoxTop
         BottomIV.Left = FluidIV.Left
-        BottomIV.Width = DoubleD
+        BottomIV.Width = BoxWidth
         BottomIVLbl.Top = LblTop
         BottomIVLbl.Left = FluidIVLbl.Left
         BtmUnit.Left = FluUnit.Left
@@ -274,17 +274,17 @@ Partial Public Class SmbSetup
 
         If DoNotHandleEvents Then Exit Sub
 
-        Dim CF As Decimal
+        Dim velfac As Decimal
 
         If InSmbPage Then
-            ' CF combines the flow-rate, area (DUnit squared) and velocity factors. value * S / CF
-            ' turns the bottom velocity into a flow rate for the matching Fluid control. With
-            ' every factor 1 and S = 2, a value of 3 gives 6.
-            CF = ConversionFactor("flowrate", QUnit)
-            CF = CF / ConversionFactor("area", DUnit + "2")
-            CF = CF / ConversionFactor("velocity", uUnit)
+            ' velfac combines the flow-rate, area (DUnit squared) and velocity factors. value * S /
+            ' velfac turns the bottom velocity into a flow rate for the matching Fluid control.
+            ' With every factor 1 and S = 2, a value of 3 gives 6.
+            velfac = ConversionFactor("flowrate", QUnit)
+            velfac = velfac / ConversionFactor("area", DUnit + "2")
+            velfac = velfac / ConversionFactor("velocity", uUnit)
 
-            Dim Temp As Decimal = sender.Value * S / CF
+            Dim Temp As Decimal = sender.Value * S / velfac
             Select Case sender.name
                 Case "BottomI"
                     SetValidValue(FluidI, Temp, 1)
@@ -319,7 +319,7 @@ Partial Public Class SmbSetup
 
         If DoNotHandleEvents Then Exit Sub
 
-        Dim Delta, QDEquiv, QEEquiv, QFEquiv, QLEquiv As Decimal
+        Dim Delta, QDEquiv As Decimal
         ' Reading Value first commits typed text (its ValueChanged runs this handler in full), so
         ' the stored flows below already hold that value and a Leave does not apply it twice.
         Dim x As Decimal = sender.Value
@@ -338,7 +338,7 @@ Partial Public Class SmbSetup
                 Delta = x - QDEquiv
                 ' A zero change exits before anything is written, so a Leave that follows
                 ' ValueChanged does no work.
-                If CDbl(Delta) = 0 Then
+                If Delta = 0 Then
                     Exit Sub
                 End If
                 ' This starts from Q(1), since on the TMB page the controls show velocities.
@@ -362,9 +362,8 @@ Partial Public Class SmbSetup
                 End If
 
             Case "QE"
-                QEEquiv = Q(1) - Q(2)
-                Delta = x - QEEquiv
-                If CDbl(Delta) = 0 Then
+                Delta = x - (Q(1) - Q(2))
+                If Delta = 0 Then
                     Exit Sub
                 End If
                 ' Lowering Q(2) by Delta raises QE. Q(3) and Q(4) then follow by the same amount
@@ -384,9 +383,8 @@ Partial Public Class SmbSetup
                 End If
 
             Case "QF"
-                QFEquiv = Q(3) - Q(2)
-                Delta = x - QFEquiv
-                If CDbl(Delta) = 0 Then
+                Delta = x - (Q(3) - Q(2))
+                If Delta = 0 Then
                     Exit Sub
                 End If
                 ' QF grows with Q(3). Shifting Q(4) by the same amount keeps QR.
@@ -399,9 +397,8 @@ Partial Public Class SmbSetup
                 End If
 
             Case "QR"
-                QLEquiv = Q(3) - Q(4)
-                Delta = x - QLEquiv
-                If CDbl(Delta) = 0 Then
+                Delta = x - (Q(3) - Q(4))
+                If Delta = 0 Then
                     Exit Sub
                 End If
                 ' QR grows as Q(4) falls. When Q(4) hits its minimum, Q(3) is set to QR.Value and
@@ -418,7 +415,7 @@ Partial Public Class SmbSetup
 
             Case "QL"
                 Delta = QL.Value - Q(4)
-                If CDbl(Delta) = 0 Then
+                If Delta = 0 Then
                     Exit Sub
                 End If
                 ' Shifting all four zones by the same Delta leaves QE, QF, QR and the recycle QD
@@ -481,15 +478,15 @@ Partial Public Class SmbSetup
         ' put back only if SetValidValue returns True. Without Ctrl the change is handled as a new
         ' Solid value.
         If (sender.ModifierKeys And Keys.Control) = Keys.Control Then
-            Dim CF As Decimal
+            Dim Fac As Decimal
             If InSmbPage Then
-                CF = ConversionFactor("time", TUnit) / ConversionFactor("time", SUnit.Text) * TShift
-                If SetValidValue(Solid, CF, 0) Then SUnit.Text = TUnit
+                Fac = ConversionFactor("time", TUnit) / ConversionFactor("time", SUnit.Text) * TShift
+                If SetValidValue(Solid, Fac, 0) Then SUnit.Text = TUnit
             ElseIf InTmbPage Then
-                CF = ConversionFactor("velocity", uUnit) / ConversionFactor("velocity", SUnit.Text)
+                Fac = ConversionFactor("velocity", uUnit) / ConversionFactor("velocity", SUnit.Text)
                 Dim vOld() As Decimal = v.Clone()
-                For i As Integer = 1 To 4 : v(i) *= CF : Next
-                If SetValidValue(Solid, CF * vS, 0) Then v = vOld : SUnit.Text = uUnit
+                For i As Integer = 1 To nZone : v(i) *= Fac : Next
+                If SetValidValue(Solid, Fac * vS, 0) Then v = vOld : SUnit.Text = uUnit
             End If
         Else
             Solid_ValueChanged(sender, e)

@@ -13,12 +13,12 @@ Partial Public Class SmbSetup
 
         ' COLUMN WIDTHS
         ' Divide the available width less 400 into 8ths
-        Dim W, Wmid, Wsmall, I As Integer
+        Dim W, Wmid, Wlarge, I As Integer
         ' Widths above 400 are shared out in eighths. At a width of 800, W=50, Wmid=100 and
-        ' Wsmall=150. Below 400, W goes negative and the controls shrink below their base sizes.
+        ' Wlarge=150. Below 400, W goes negative and the controls shrink below their base sizes.
         W = (KfavConcPage.Width - 400) \ 8
         Wmid = W * 2
-        Wsmall = Wmid + W
+        Wlarge = Wmid + W
         Dim WKfavUnBoxMin As Integer = 156
         Dim WCUnBoxMin As Integer = 168
         Dim WCUnBoxPref As Integer = 228 + Wmid
@@ -32,7 +32,7 @@ Partial Public Class SmbSetup
         Dim WCFacTxt As Integer = 62
         Dim LCFacTxt As Integer = 89
         Dim LCdtxt As Integer = 155 + Wmid
-        Dim WKfavUnBox As Integer = WKfavUnBoxMin + Wsmall
+        Dim WKfavUnBox As Integer = WKfavUnBoxMin + Wlarge
 
         ' BOX SIZING 
         ' Set height and width of the unit boxes based on the available width
@@ -41,9 +41,9 @@ Partial Public Class SmbSetup
         ' Set width and position for units
         KfavUnit.Left = LKfavUnBox + W
         KfavUnit.Width = 70 + Wmid
-        ConcUnitBox.Left = WCUnBoxMin + Wsmall
+        ConcUnitBox.Left = WCUnBoxMin + Wlarge
         ConcUnitBox.Height = KfavUnitBox.Height
-        ConcUnitBox.Width = WCUnBoxPref + Wsmall
+        ConcUnitBox.Width = WCUnBoxPref + Wlarge
         ConcUnit.Left = WKfavUnTxt + W
         ConcUnit.Width = 78 + Wmid
         KfavBox.Top = 48
@@ -56,14 +56,14 @@ Partial Public Class SmbSetup
 
         ' Component Stuff
 
-        Dim ComponentControlHeight, NextControlTop As Integer
+        Dim RowGap, NextControlTop As Integer
         Dim PixelsAvailableForControls As Integer = KfavConcPage.Height - KfavBox.Top - CompNameLbl2.Height
         ' The vertical gap is split across MaxNumComp+2 spaces and capped at one control height.
         ' With 400 available, 10 components of height 20: (400-200-12)/12 = 15.67, stored as 16.
-        ComponentControlHeight = (PixelsAvailableForControls - MaxNumComp * CompName2(1).Height - 12) / (MaxNumComp + 2)
-        If ComponentControlHeight > CompName2(1).Height Then ComponentControlHeight = CompName2(1).Height
-        CompNameLbl2.Top = 10 + ComponentControlHeight
-        NextControlTop = CompNameLbl2.Top + CompNameLbl2.Height + ComponentControlHeight
+        RowGap = (PixelsAvailableForControls - MaxNumComp * CompName2(1).Height - 12) / (MaxNumComp + 2)
+        If RowGap > CompName2(1).Height Then RowGap = CompName2(1).Height
+        CompNameLbl2.Top = 10 + RowGap
+        NextControlTop = CompNameLbl2.Top + CompNameLbl2.Height + RowGap
         For I = 1 To MaxNumComp
             CompLbl2(I).Top = NextControlTop + 3
             CompName2(I).Top = NextControlTop
@@ -80,7 +80,7 @@ Partial Public Class SmbSetup
             Conc0(I).Top = NextControlTop
             Conc0(I).Left = LCdtxt + Wmid
             Conc0(I).Width = WCFacTxt + W
-            NextControlTop = NextControlTop + CompName2(I).Height + ComponentControlHeight
+            NextControlTop = NextControlTop + CompName2(I).Height + RowGap
         Next
         KfavLbl.Left = CInt(CompNameLbl2.Left + WCUnTxt + W * 2.5)
         KfavLbl.Top = CompNameLbl2.Top

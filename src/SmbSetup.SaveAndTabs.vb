@@ -8,7 +8,7 @@ Partial Public Class SmbSetup
     '------------------------------------------------------
 
     Public Function SaveData() As String
-        Dim ComponentFile As String
+        Dim PathName As String
         Dim i As Integer
         Dim activectrl As Object
 
@@ -25,9 +25,9 @@ Partial Public Class SmbSetup
         TabControl.Focus()
         If Not activectrl Is Nothing Then activectrl.focus()
 
-        ComponentFile = Path.Combine(DataDirName, DataFileName)
+        PathName = Path.Combine(DataDirName, DataFileName)
         ' An existing file of this name is overwritten, not appended to.
-        Dim swriter As New StreamWriter(ComponentFile)
+        Dim swriter As New StreamWriter(PathName)
 
         '---Record information of operation conditions 
         swriter.WriteLine(DataFileDescription)
@@ -133,12 +133,10 @@ Partial Public Class SmbSetup
       ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) _
       Handles Me.Closing
 
-        Dim Msg As String
         Dim resp As Microsoft.VisualBasic.MsgBoxResult
 
         If Modified Then
-            Msg = "Save change?"
-            resp = MsgBox(Msg, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Me.Text)
+            resp = MsgBox("Save change?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Me.Text)
             Select Case resp
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
@@ -274,7 +272,7 @@ Partial Public Class SmbSetup
                 SetValidValue(Solid, vS, 0)
                 SUnit.Items.AddRange(VelocityUnit)
                 If uUnit = "" Then
-                    SUnit.SelectedIndex = 4
+                    SUnit.SelectedIndex = DefaultVelocityUnit
                 Else
                     SUnit.Text = uUnit
                 End If
@@ -324,7 +322,7 @@ Partial Public Class SmbSetup
 
     Private Sub CompPage_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles CompPage.Layout
 
-        Dim i, TopPos, nccover, LeftMargin As Integer
+        Dim i, TopPos, SpareWidth, LeftMargin As Integer
         Dim l1, l2 As Integer
 
         ' A minimized window has no usable client size, and the widths computed from it would be
@@ -342,8 +340,8 @@ Partial Public Class SmbSetup
         '
         ' Enumerate label and combo box from left to right
         '
-        nccover = CompPage.Width - 400
-        LeftMargin = nccover \ 6
+        SpareWidth = CompPage.Width - 400
+        LeftMargin = SpareWidth \ 6
 
         CompBox.Top = 48
         CompBox.Height = CompPage.Height - CompBox.Top - 1
