@@ -250,24 +250,24 @@ Partial Public Class SmbSetup
         Dim TankWidth As Integer
         Dim DistanceTanks As Integer
         Dim ZoneNr As Integer
-        Dim PumpLeft As Integer
+        Dim LiquidHeight As Integer
         Dim DistancePumps As Integer
-        Dim TotalPumps As Integer
+        Dim LineEndX As Integer
         Dim IntervalBetweenTanks As Integer
         Dim TopZone As Integer
         Dim BottomZone As Integer
-        Dim MaximumSolidVelocity As Decimal
+        Dim VelocityScale As Decimal
         Dim i As Integer
         Dim TotalBlockHeight As Integer
         Dim BottomTankLiquid As Integer
         Dim TopBlock As Integer
-        Dim BottomBlock As Integer
+        Dim TankHeight As Integer
         Dim SolidRectangle As Rectangle
         Dim LiquidRectangle As Rectangle
         Dim CentreTank As Integer
-        Dim ExtrLeft As Integer
-        Dim CentreTanks As Integer
-        Dim Solid As Boolean
+        Dim ApparatusLeft As Integer
+        Dim ApparatusWidth As Integer
+        Dim DrawLiquid As Boolean
         Dim NumberOfTanks As Integer
         Dim TanksRight As Integer
         Dim TankSize As Integer
@@ -275,12 +275,11 @@ Partial Public Class SmbSetup
         Dim TankNr As Integer
 
 
-        ' This local hides the Solid control inside this method. It is True on the SMB and TMB sub
-        ' pages, where liquid levels are drawn.
-        Solid = (InSmbPage Or InTmbPage)
+        ' True on the SMB and TMB sub pages, where liquid levels are drawn.
+        DrawLiquid = (InSmbPage Or InTmbPage)
         ' In the apparatus and SMB pages the columns have pumps and zone gaps between them.
         ' Otherwise both gaps are zero.
-        Dim AB As Boolean = (InApparatusPage Or InSmbPage)
+        Dim ShowPumps As Boolean = (InApparatusPage Or InSmbPage)
 
         '
         m = e.Graphics
@@ -291,18 +290,18 @@ Partial Public Class SmbSetup
         '
         ' Screen dimensions
         '
-        CentreTanks = ((ApparatusPanel.Width - 60))
+        ApparatusWidth = ((ApparatusPanel.Width - 60))
         '
         ' Pump and tank dimensions. Horizontally proportional to screen area territory
         '
-        If AB Then
-            DistancePumps = CentreTanks \ 40
-            DistanceTanks = CentreTanks \ 16
+        If ShowPumps Then
+            DistancePumps = ApparatusWidth \ 40
+            DistanceTanks = ApparatusWidth \ 16
             TankWidth = DistanceTanks
         Else
             DistancePumps = 0
             DistanceTanks = 0
-            TankWidth = CentreTanks \ 16
+            TankWidth = ApparatusWidth \ 16
         End If
 
         IntervalBetweenTanks = DistanceTanks \ 2
@@ -312,13 +311,13 @@ Partial Public Class SmbSetup
         BottomZone = TankWidth : NumberOfTanks = 0
         ' BottomZone is borrowed here for the width that is not column: one TankWidth at each end,
         ' a pump gap between the columns of a zone and a DistanceTanks gap between zones. Example:
-        ' a panel 860 wide in the apparatus page with two columns per zone gives CentreTanks 800,
+        ' a panel 860 wide in the apparatus page with two columns per zone gives ApparatusWidth 800,
         ' pump gaps 20 and zone gaps 50, so 50 + 4*20 + 3*50 + 50 = 330 and TankSize = (800 - 330)
         ' \ 8 = 58.
-        For i = 1 To 4
+        For i = 1 To nZone
             NumberOfTanks = NumberOfTanks + n(i)
             BottomZone = BottomZone + (DistancePumps * Max(0, n(i) - 1))
-            If i = 4 Then
+            If i = nZone Then
                 BottomZone = BottomZone + TankWidth
             Else
                 BottomZone = BottomZone + DistanceTanks
@@ -331,20 +330,20 @@ Partial Public Class SmbSetup
             ' With no columns the width is zero, which avoids dividing by zero.
             TankSize = 0
         Else
-            TankSize = (CentreTanks - BottomZone) \ NumberOfTanks
+            TankSize = (ApparatusWidth - BottomZone) \ NumberOfTanks
         End If
         '
         ' Total width of apparatus
         '
-        CentreTanks = (TankSize * NumberOfTanks + BottomZone)
+        ApparatusWidth = (TankSize * NumberOfTanks + BottomZone)
         '
         ' Centre apparatus horizontally
         '
-        ApparatusRight = (ApparatusPanel.Width - 8 + CentreTanks) \ 2
+        ApparatusRight = (ApparatusPanel.Width - 8 + ApparatusWidth) \ 2
         ' In the same example the drawing is 58*8 + 330 = 794 wide, ApparatusRight = (860 - 8 +
-        ' 794) \ 2 = 823 and ExtrLeft = 29, so the drawing is centred and built leftwards from
+        ' 794) \ 2 = 823 and ApparatusLeft = 29, so the drawing is centred and built leftwards from
         ' ApparatusRight.
-        ExtrLeft = ApparatusRight - CentreTanks
+        ApparatusLeft = ApparatusRight - ApparatusWidth
         '
         ' Height of apparatus is distance between raffinate and feed label
         '
@@ -352,8 +351,8 @@ Partial Public Class SmbSetup
         ' From here on BottomZone is reused as a vertical coordinate.
         TopZone = Adso.Top + Adso.Height
         'for one apparatus only three labels necessary
-        If AB Then
-            ' With AB only three labels are used, and desorbent and feed move to the top edge.
+        If ShowPumps Then
+            ' With ShowPumps only three labels are used, and desorbent and feed move to the top edge.
             Adso.Hide()
             Deso.Top = 0
             Feed.Top = 0
@@ -369,26 +368,26 @@ Partial Public Class SmbSetup
         TopZone = TopZone + 1
         BottomZone = BottomZone - 1
         TotalBlockHeight = BottomZone - TopZone
-        BottomBlock = TotalBlockHeight \ 2
+        TankHeight = TotalBlockHeight \ 2
         ' When half the free height exceeds the column width, the column height becomes the
         ' average of the two. Example: 200 and 58 give 129.
-        If BottomBlock > TankSize Then
-            BottomBlock = (BottomBlock + TankSize) \ 2
+        If TankHeight > TankSize Then
+            TankHeight = (TankHeight + TankSize) \ 2
         End If
         CentreTank = (TopZone + BottomZone) \ 2
-        TopBlock = CentreTank - BottomBlock \ 4
-        BottomTank = CentreTank + BottomBlock \ 4
-        TopTank = CentreTank - BottomBlock \ 2
+        TopBlock = CentreTank - TankHeight \ 4
+        BottomTank = CentreTank + TankHeight \ 4
+        TopTank = CentreTank - TankHeight \ 2
         TanksRight = ApparatusRight
-        If AB Then
+        If ShowPumps Then
             BottomTankLiquid = BottomTank
         Else
-            BottomTankLiquid = CentreTank + BottomBlock \ 2
+            BottomTankLiquid = CentreTank + TankHeight \ 2
         End If
         '
         ' Draw fluid inlet lines
         '
-        If AB Then
+        If ShowPumps Then
             m.DrawLine(LongPen, New Point(TanksRight, TopZone), New Point(TanksRight, CentreTank))
             m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(TanksRight - TankWidth, CentreTank))
         Else
@@ -404,28 +403,28 @@ Partial Public Class SmbSetup
         '
         ' Maximum velocity used for scaling the liquid level in the tanks
         '
-        MaximumSolidVelocity = vS * 2
+        VelocityScale = vS * 2
         ' The liquid scale is at least twice vS, and large enough that the larger of v(1) and v(3)
         ' fills at most 90 percent of a column. Example: vS 1 and v(1) 2.7 give a scale of 3, so
         ' zone 1 is drawn 90 percent full.
-        If (Max(v(1), v(3)) / 0.9) > MaximumSolidVelocity Then MaximumSolidVelocity = Max(v(1), v(3)) / 0.9
+        If (Max(v(1), v(3)) / 0.9) > VelocityScale Then VelocityScale = Max(v(1), v(3)) / 0.9
         '
         ' Draw all tanks
 
-        For ZoneNr = 1 To 4
+        For ZoneNr = 1 To nZone
             ' Height of liquid part of the tanks
-            PumpLeft = (BottomBlock * v(ZoneNr)) / MaximumSolidVelocity
+            LiquidHeight = (TankHeight * v(ZoneNr)) / VelocityScale
             ' A negative zone velocity draws no liquid. The liquid rectangle grows up from the
             ' bottom edge of the column.
-            If PumpLeft < 0 Then PumpLeft = 0
+            If LiquidHeight < 0 Then LiquidHeight = 0
             ' Zones are drawn right to left with zone 1 at the right edge, so TanksRight only
             ' decreases.
             For TankNr = 1 To n(ZoneNr)
                 ' Draw tanks and pumps
-                SolidRectangle = New Rectangle(TanksRight - TankSize, TopTank, TankSize, BottomBlock)
-                LiquidRectangle = New Rectangle(TanksRight - TankSize, TopTank + BottomBlock - PumpLeft, TankSize, PumpLeft)
+                SolidRectangle = New Rectangle(TanksRight - TankSize, TopTank, TankSize, TankHeight)
+                LiquidRectangle = New Rectangle(TanksRight - TankSize, TopTank + TankHeight - LiquidHeight, TankSize, LiquidHeight)
                 m.FillRectangle(Red, SolidRectangle)
-                If Solid Then
+                If DrawLiquid Then
                     m.FillRectangle(Yellow, SolidRectangle)
                     m.FillRectangle(Blue, LiquidRectangle)
                 Else
@@ -437,35 +436,35 @@ Partial Public Class SmbSetup
                 '
                 TanksRight = TanksRight - TankSize
                 If TankNr < n(ZoneNr) Then
-                    If AB Then m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(TanksRight - DistancePumps, CentreTank))
+                    If ShowPumps Then m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(TanksRight - DistancePumps, CentreTank))
                     TanksRight = TanksRight - DistancePumps
                 End If
             Next
             '
             ' Draw next bypassing line
             '
-            If ZoneNr = 4 Then
+            If ZoneNr = nZone Then
                 ' After zone 4 the apparatus view runs the line to the left edge of the drawing.
-                If AB Then TotalPumps = ExtrLeft Else TotalPumps = TanksRight - TankWidth
+                If ShowPumps Then LineEndX = ApparatusLeft Else LineEndX = TanksRight - TankWidth
             Else
-                TotalPumps = TanksRight - DistanceTanks
+                LineEndX = TanksRight - DistanceTanks
             End If
-            If AB Then
-                m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(TotalPumps, CentreTank))
+            If ShowPumps Then
+                m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(LineEndX, CentreTank))
             Else
-                If ZoneNr = 4 Then
-                    m.DrawLine(LongPen, New Point(TanksRight, BottomTank), New Point(TotalPumps, BottomTank))
-                    m.DrawLine(ShortPen, New Point(TotalPumps, TopBlock), New Point(TanksRight, TopBlock))
+                If ZoneNr = nZone Then
+                    m.DrawLine(LongPen, New Point(TanksRight, BottomTank), New Point(LineEndX, BottomTank))
+                    m.DrawLine(ShortPen, New Point(LineEndX, TopBlock), New Point(TanksRight, TopBlock))
                 End If
             End If
             '
-            TanksRight = TotalPumps
+            TanksRight = LineEndX
             '
             ' Draw inlet and outlet lines for this zone
             '
             Select Case ZoneNr
                 Case 1
-                    If AB Then
+                    If ShowPumps Then
                         ' Zones 1 and 3 end in the extract and raffinate outlets, drawn downwards.
                         ' Zone 2 gets the feed line, drawn towards the columns.
                         m.DrawLine(LongPen, New Point(TanksRight + IntervalBetweenTanks, CentreTank), New Point(TanksRight + IntervalBetweenTanks, BottomZone))
@@ -474,14 +473,14 @@ Partial Public Class SmbSetup
                     End If
                     Extr.Left = TanksRight + IntervalBetweenTanks - Extr.Width / 2
                 Case 2
-                    If AB Then
+                    If ShowPumps Then
                         m.DrawLine(LongPen, New Point(TanksRight + IntervalBetweenTanks, TopZone), New Point(TanksRight + IntervalBetweenTanks, CentreTank))
                     Else
                         m.DrawLine(LongPen, New Point(TanksRight + IntervalBetweenTanks, BottomZone), New Point(TanksRight + IntervalBetweenTanks, BottomTankLiquid))
                     End If
                     Feed.Left = TanksRight + IntervalBetweenTanks - Feed.Width / 2
                 Case 3
-                    If AB Then
+                    If ShowPumps Then
                         m.DrawLine(LongPen, New Point(TanksRight + IntervalBetweenTanks, CentreTank), New Point(TanksRight + IntervalBetweenTanks, BottomZone))
                     Else
                         m.DrawLine(LongPen, New Point(TanksRight + IntervalBetweenTanks, BottomTankLiquid), New Point(TanksRight + IntervalBetweenTanks, BottomZone))
@@ -493,7 +492,7 @@ Partial Public Class SmbSetup
         '
         ' Draw outlet line of internal
         '
-        If AB Then
+        If ShowPumps Then
             m.DrawLine(LongPen, New Point(TanksRight, CentreTank), New Point(TanksRight, BottomZone))
         Else
             m.DrawLine(LongPen, New Point(TanksRight, BottomTank), New Point(TanksRight, BottomZone))
@@ -522,11 +521,11 @@ Partial Public Class SmbSetup
         AlphaBetaPage.SuspendLayout()
         '
         Dim ParameterBoxWidth As Integer
-        Dim NameBoxWidth As Integer = (AlphaBetaPage.Width - 400)
+        Dim SpareWidth As Integer = (AlphaBetaPage.Width - 400)
         '
         ' Define alpha and beta textbox width
         '
-        ParameterBoxWidth = NameBoxWidth \ 12
+        ParameterBoxWidth = SpareWidth \ 12
         DimlessBox.Top = 48
         DimlessBox.Height = AlphaBetaPage.Height - DimlessBox.Top - 1
         DimlessBox.Width = AlphaBetaPage.Width - 8
@@ -539,28 +538,28 @@ Partial Public Class SmbSetup
         GammaBox.Width = AlphaBetaPage.Width - GammaBox.Left - 4
 
         ' Determine vertical spacing between components
-        Dim HighestComp As Integer = (AlphaBetaPage.Height - DimlessBox.Top - CompNameLbl4.Height - MaxNumComp * CompName4(1).height - 12) / (MaxNumComp + 2)
+        Dim RowGap As Integer = (AlphaBetaPage.Height - DimlessBox.Top - CompNameLbl4.Height - MaxNumComp * CompName4(1).height - 12) / (MaxNumComp + 2)
         '
-        If HighestComp > CompName4(1).height Then HighestComp = CompName4(1).height
+        If RowGap > CompName4(1).height Then RowGap = CompName4(1).height
 
-        ' HighestComp is the gap between rows, shared over MaxNumComp + 2 gaps and capped at the
+        ' RowGap is the gap between rows, shared over MaxNumComp + 2 gaps and capped at the
         ' height of one name box.
-        CompNameLbl4.Top = 10 + HighestComp
-        ParameterLbl.Top = 8 + HighestComp
+        CompNameLbl4.Top = 10 + RowGap
+        ParameterLbl.Top = 8 + RowGap
         ParameterLbl.Left = 99 + ParameterBoxWidth * 2
 
         ' Determine top location of textboxes
-        Dim LocationTag As Integer = CompNameLbl4.Top + CompNameLbl4.Height + HighestComp
+        Dim FirstRowTop As Integer = CompNameLbl4.Top + CompNameLbl4.Height + RowGap
         Dim i As Integer
         Dim ComponentNumber As Integer
         Dim CurrentLeft As Integer
         Dim AlphaRefLeft As Integer
 
-        Dim TagTop As Integer
-        Dim TagHeight As Integer = 0
+        Dim RowTop As Integer
+        Dim RowOffset As Integer = 0
 
         DirectionPanel.Left = GammaBox.Left + 3
-        DirectionPanel.Top = LocationTag
+        DirectionPanel.Top = FirstRowTop
         DirectionPanel.Width = DimlessBox.Width - DirectionPanel.Left - 4
         DirectionPanel.Height = DimlessBox.Height - DirectionPanel.Top - 4
 
@@ -570,42 +569,42 @@ Partial Public Class SmbSetup
         For ComponentNumber = 1 To MaxNumComp
             '
             ' Determine location of components and parameters
-            TagTop = LocationTag + TagHeight
+            RowTop = FirstRowTop + RowOffset
 
-            CompLbl4(ComponentNumber).Top = TagTop + 3
-            CompName4(ComponentNumber).Top = TagTop
+            CompLbl4(ComponentNumber).Top = RowTop + 3
+            CompName4(ComponentNumber).Top = RowTop
             CompName4(ComponentNumber).Width = 76 + ParameterBoxWidth
-            Parameter(ComponentNumber).Top = TagTop
+            Parameter(ComponentNumber).Top = RowTop
             Parameter(ComponentNumber).Left = 100 + ParameterBoxWidth * 2
             Parameter(ComponentNumber).Width = 48 + ParameterBoxWidth
 
             '
             ' Spacing between the components of a zone
             CurrentLeft = 7
-            For i = 4 To 1 Step -1
+            For i = nZone To 1 Step -1
                 ' Spacing between the components
-                p(i, ComponentNumber).Top = TagHeight
-                p(i, ComponentNumber).Width = ComponentWidth
-                p(i, ComponentNumber).Left = CurrentLeft
+                AlphaBetaLbl(i, ComponentNumber).Top = RowOffset
+                AlphaBetaLbl(i, ComponentNumber).Width = ComponentWidth
+                AlphaBetaLbl(i, ComponentNumber).Left = CurrentLeft
                 ' The column stride is 61 + 2*ParameterBoxWidth, the same as ZoneDistance below,
-                ' which keeps each gamma box in line with its column of p boxes. Example: a page
+                ' which keeps each gamma box in line with its column of AlphaBetaLbl boxes. Example: a page
                 ' 880 wide gives ParameterBoxWidth (880 - 400) \ 12 = 40 and a stride of 141.
                 CurrentLeft = CurrentLeft + ComponentWidth + 11 + ParameterBoxWidth
             Next
-            TagHeight = TagHeight + (CompName(ComponentNumber).Height + HighestComp)
+            RowOffset = RowOffset + (CompName(ComponentNumber).Height + RowGap)
         Next
         '
         ' Alpha and Beta labels
         '
         AlphaRefLeft = DirectionPanel.Left + ParameterBoxWidth \ 2
-        ' The zone labels sit on the page, so DirectionPanel.Left is added to the p offsets.
-        ZoneILbl.Left = AlphaRefLeft + p(4, 1).Left + 6
+        ' The zone labels sit on the page, so DirectionPanel.Left is added to the AlphaBetaLbl offsets.
+        ZoneILbl.Left = AlphaRefLeft + AlphaBetaLbl(4, 1).Left + 6
         ZoneILbl.Top = CompNameLbl4.Top
-        ZoneIILbl.Left = AlphaRefLeft + p(3, 1).Left + 4
+        ZoneIILbl.Left = AlphaRefLeft + AlphaBetaLbl(3, 1).Left + 4
         ZoneIILbl.Top = CompNameLbl4.Top
-        ZoneIIILbl.Left = AlphaRefLeft + p(2, 1).Left + 3
+        ZoneIIILbl.Left = AlphaRefLeft + AlphaBetaLbl(2, 1).Left + 3
         ZoneIIILbl.Top = CompNameLbl4.Top
-        ZoneIVLbl.Left = AlphaRefLeft + p(1, 1).Left + 2
+        ZoneIVLbl.Left = AlphaRefLeft + AlphaBetaLbl(1, 1).Left + 2
         ZoneIVLbl.Top = CompNameLbl4.Top
         ComponentWidth = ComponentWidth + 12
 
@@ -651,14 +650,14 @@ Partial Public Class SmbSetup
             ' Only beta radiobutton is selected
             Dim Red As New System.Drawing.SolidBrush(Color.DarkOrange)
             Dim Blue As New System.Drawing.SolidBrush(Color.SkyBlue)
-            For ZoneNumber = 1 To 4
+            For ZoneNumber = 1 To nZone
                 ' Triangles are drawn only for the components in use, up to NumComp.
                 For ComponentNumber As Integer = 1 To NumComp.Value
-                    Middle = (p(ZoneNumber, ComponentNumber).Top + p(ZoneNumber, ComponentNumber).Height \ 2)
+                    Middle = (AlphaBetaLbl(ZoneNumber, ComponentNumber).Top + AlphaBetaLbl(ZoneNumber, ComponentNumber).Height \ 2)
                     ' A beta of exactly 1 passes both tests and gets both triangles.
-                    If CDbl(p(ZoneNumber, ComponentNumber).Text) >= 1 Then
+                    If CDbl(AlphaBetaLbl(ZoneNumber, ComponentNumber).Text) >= 1 Then
                         ' beta >= 1 draw triangle pointing to the left
-                        Left = p(ZoneNumber, ComponentNumber).Left - 6
+                        Left = AlphaBetaLbl(ZoneNumber, ComponentNumber).Left - 6
                         Dim PP(3) As Point
                         PP(0) = New Point(Left, Middle)
                         PP(1) = New Point(Left + 6, Middle - 9)
@@ -667,10 +666,10 @@ Partial Public Class SmbSetup
                         PP(3) = New Point(Left, Middle)
                         m.FillPolygon(Blue, PP)
                     End If
-                    If CDbl(p(ZoneNumber, ComponentNumber).Text) <= 1 Then
+                    If CDbl(AlphaBetaLbl(ZoneNumber, ComponentNumber).Text) <= 1 Then
                         ' beta <= 1 draw triangle pointing to the right
                         '
-                        Left = p(ZoneNumber, ComponentNumber).Left + p(ZoneNumber, ComponentNumber).Width + 5
+                        Left = AlphaBetaLbl(ZoneNumber, ComponentNumber).Left + AlphaBetaLbl(ZoneNumber, ComponentNumber).Width + 5
                         Dim PP(3) As Point
                         PP(0) = New Point(Left, Middle)
                         PP(1) = New Point(Left - 5, Middle - 8)

@@ -41,7 +41,7 @@ Partial Public Class SmbSetup
                 Parameter(i).ForeColor = Color.Black
                 Parameter(i).backColor = Color.FromArgb(224, 224, 224)
                 For j = 1 To nZone
-                    p(j, i).BackColor = Color.FromArgb(224, 224, 224)
+                    AlphaBetaLbl(j, i).BackColor = Color.FromArgb(224, 224, 224)
                 Next j
             Else
                 CompLbl(i).enabled = False
@@ -66,7 +66,7 @@ Partial Public Class SmbSetup
                 Parameter(i).ForeColor = Color.Gray
                 Parameter(i).BackColor = SystemColors.Control
                 For j = 1 To nZone
-                    p(j, i).BackColor = SystemColors.Control
+                    AlphaBetaLbl(j, i).BackColor = SystemColors.Control
                 Next j
             End If
         Next i

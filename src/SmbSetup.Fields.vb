@@ -194,7 +194,7 @@ Partial Public Class SmbSetup
     ''' <summary>
     ''' Declared (4, 6), this holds 5 by 7 labels.
     ''' </summary>
-    Private p(4, 6) As Label
+    Private AlphaBetaLbl(nZone, 6) As Label
     Private Parameter1(6) As Decimal
     Private Parameter2(6) As Decimal
     Private Para2NonZero(6) As Decimal
@@ -204,13 +204,13 @@ Partial Public Class SmbSetup
     Private C0(6) As Decimal
     Private Porosity As Decimal = 0.46D
     Private S As Decimal = 20
-    Private n(4) As Integer
+    Private n(nZone) As Integer
 
     ''' <summary>
     ''' Q, v and n each have indices 0 through 4.
     ''' </summary>
-    Private Q(4) As Decimal
-    Private v(4) As Decimal
+    Private Q(nZone) As Decimal
+    Private v(nZone) As Decimal
     Private TShift As Decimal = 10
     Private vS As Decimal = 1
 

@@ -291,17 +291,17 @@ Partial Public Class SmbSetup
                     Parameter.Item(i).Dispose()
                 End If
             Next
-            ' Both dimensions of p start at 1 in use; row 0 and column 0 are never filled.
+            ' Both dimensions of AlphaBetaLbl start at 1 in use; row 0 and column 0 are never filled.
             ' Example: MaxNumComp = 3 gives indices (0..4, 0..3), with 4 × 3 labels created.
-            ReDim p(5 - 1, MaxNumComp + 1 - 1)
+            ReDim AlphaBetaLbl(nZone, MaxNumComp)
             For i = 1 To MaxNumComp
-                For k = 1 To 5 - 1
-                    p(k, i) = New Label
-                    p(k, i).Size = New System.Drawing.Size(66, 20)
-                    p(k, i).Font = New System.Drawing.Font("MS UI Gothic", 9, FontStyle.Regular)
-                    p(k, i).BorderStyle = BorderStyle.Fixed3D
-                    p(k, i).TextAlign = ContentAlignment.MiddleCenter
-                    DirectionPanel.Controls.Add(p(k, i))
+                For k = 1 To nZone
+                    AlphaBetaLbl(k, i) = New Label
+                    AlphaBetaLbl(k, i).Size = New System.Drawing.Size(66, 20)
+                    AlphaBetaLbl(k, i).Font = New System.Drawing.Font("MS UI Gothic", 9, FontStyle.Regular)
+                    AlphaBetaLbl(k, i).BorderStyle = BorderStyle.Fixed3D
+                    AlphaBetaLbl(k, i).TextAlign = ContentAlignment.MiddleCenter
+                    DirectionPanel.Controls.Add(AlphaBetaLbl(k, i))
                 Next
             Next
         End Set

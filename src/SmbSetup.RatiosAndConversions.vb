@@ -197,7 +197,7 @@ Partial Public Class SmbSetup
         Dim iCom, iZone As Integer
         For iZone = 1 To 4
             For iCom = 1 To NumComp.Value
-                p(iZone, iCom).Text = ComSub.Approx(Alpha(iZone, iCom), 4)
+                AlphaBetaLbl(iZone, iCom).Text = ComSub.Approx(Alpha(iZone, iCom), 4)
             Next iCom
         Next iZone
     End Sub
@@ -205,7 +205,7 @@ Partial Public Class SmbSetup
         Dim iCom, iZone As Integer
         For iZone = 1 To 4
             For iCom = 1 To NumComp.Value
-                p(iZone, iCom).Text = ComSub.Approx(Beta(iZone, iCom), 4)
+                AlphaBetaLbl(iZone, iCom).Text = ComSub.Approx(Beta(iZone, iCom), 4)
             Next iCom
         Next iZone
     End Sub
