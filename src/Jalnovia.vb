@@ -103,15 +103,13 @@ Partial Public Class Jalnovia
     Private Sub MenuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuSave.Click
         Dim c As Object = Me.ActiveMdiChild
         Dim ErrMsg As String
-        Dim t As Object
         If Not c Is Nothing Then
             ' A preview stands for the setup that opened it, as in CheckWindow; its results are
             ' not saved.
             If c.Name = "TmbRes" AndAlso c.NeedNotice Then c = c.CalledFrom
-            t = c.Name
             ' An unknown name leaves ErrMsg as Nothing, which VB compares equal to "", so no box
             ' appears.
-            Select Case t
+            Select Case c.Name
                 Case "SmbSetup"
                     ' A setup that was never saved has no file name, so Save falls through to Save
                     ' As.
@@ -136,12 +134,10 @@ Partial Public Class Jalnovia
     Private Sub MenuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuSaveAs.Click
         Dim c As Object = Me.ActiveMdiChild
         Dim ErrMsg As String
-        Dim t As Object
         If Not c Is Nothing Then
             ' As in Save, a preview stands for its setup.
             If c.Name = "TmbRes" AndAlso c.NeedNotice Then c = c.CalledFrom
-            t = c.Name
-            Select Case t
+            Select Case c.Name
                 Case "SmbSetup"
                     ErrMsg = c.SaveDataAs
                 Case "SmbRes"
@@ -282,7 +278,7 @@ Partial Public Class Jalnovia
         CheckWindow()
     End Sub
 
-    Private Sub Main_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub Jalnovia_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         CheckWindow()
     End Sub
 
@@ -306,8 +302,7 @@ Partial Public Class Jalnovia
         If c Is Nothing Then
             NoWindowsAvailable()
         Else
-            Dim s As Object = c.Name
-            Select Case s
+            Select Case c.Name
                 Case "SmbSetup"
                     SmbSetupActive(c.CheckModified)
                 Case "TmbRes"
@@ -389,14 +384,14 @@ Partial Public Class Jalnovia
         Dim f As Object
         Dim i As Integer
         For i = 1 To 1000
-            Dim b As Boolean = True
+            Dim TitleFree As Boolean = True
             For Each f In Me.MdiChildren
                 If SearchTitle = f.text Then
-                    b = False
+                    TitleFree = False
                     Exit For
                 End If
             Next f
-            If b = True Then
+            If TitleFree = True Then
                 NewFormTitle = SearchTitle
                 Exit Function
             End If

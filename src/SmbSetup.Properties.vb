@@ -373,7 +373,7 @@ Partial Public Class SmbSetup
                 Call ChangeVar(KfavTxt(iCom), KfavTxt(iCom).text)
                 ' Returns the stored value times the factor for the selected unit. Example: factor
                 ' 2 and an entry of 3 give 6.
-                Kfav = CDbl(ConversionFactor("Kfav", aKfavUnit) * aKfav(iCom))
+                Kfav = ConversionFactor("Kfav", aKfavUnit) * aKfav(iCom)
             Else
                 Kfav = 0
             End If
@@ -386,7 +386,7 @@ Partial Public Class SmbSetup
                 Call ChangeVar(ConcF(iCom), ConcF(iCom).text)
                 ' Feed and initial concentrations share the one unit CUnit, so both are converted
                 ' by the same factor.
-                ConcFeed = CDbl(ConversionFactor("conc", CUnit) * CF(iCom))
+                ConcFeed = ConversionFactor("conc", CUnit) * CF(iCom)
             Else
                 ConcFeed = 0
             End If
@@ -397,7 +397,7 @@ Partial Public Class SmbSetup
         Get
             If iCom >= 1 AndAlso iCom <= NumComp.Value Then
                 Call ChangeVar(Conc0(iCom), Conc0(iCom).text)
-                ConcPrecharge = CDbl(ConversionFactor("conc", CUnit) * C0(iCom))
+                ConcPrecharge = ConversionFactor("conc", CUnit) * C0(iCom)
             Else
                 ConcPrecharge = 0
             End If

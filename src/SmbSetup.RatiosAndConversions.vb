@@ -195,7 +195,7 @@ Partial Public Class SmbSetup
 
     Private Sub SetAlpha()
         Dim iCom, iZone As Integer
-        For iZone = 1 To 4
+        For iZone = 1 To nZone
             For iCom = 1 To NumComp.Value
                 AlphaBetaLbl(iZone, iCom).Text = ComSub.Approx(Alpha(iZone, iCom), 4)
             Next iCom
@@ -203,7 +203,7 @@ Partial Public Class SmbSetup
     End Sub
     Private Sub SetBeta()
         Dim iCom, iZone As Integer
-        For iZone = 1 To 4
+        For iZone = 1 To nZone
             For iCom = 1 To NumComp.Value
                 AlphaBetaLbl(iZone, iCom).Text = ComSub.Approx(Beta(iZone, iCom), 4)
             Next iCom
@@ -347,7 +347,7 @@ Partial Public Class SmbSetup
                 DoNotHandleEvents = True
                 ' This is the superficial velocity Q / S in velocity units, without the porosity
                 ' or solid-velocity terms used for TmbInt.
-                vv = ComSub.RoundF(qConv * Q(4) / S, CDec(BottomI.DecimalPlaces))
+                vv = ComSub.RoundF(qConv * Q(4) / S, BottomI.DecimalPlaces)
                 SetValidValue(BottomI, vv, 1)
                 vv = ComSub.RoundF(qConv * Q(3) / S, BottomII.DecimalPlaces)
                 SetValidValue(BottomII, vv, 1)
@@ -357,7 +357,7 @@ Partial Public Class SmbSetup
                 SetValidValue(BottomIV, vv, 1)
                 DoNotHandleEvents = dnh
             Case "TmbInt"
-                For i As Integer = 1 To 4
+                For i As Integer = 1 To nZone
                     ' This gives the interstitial fluid velocity relative to the moving solid. If
                     ' qConv * Q / S = 4, porosity 0.4 and vS 2, then v = 4 / 0.4 - 2 = 8.
                     v(i) = qConv * Q(i) / S / Porosity - vS

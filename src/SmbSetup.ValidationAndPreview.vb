@@ -5,16 +5,6 @@ Partial Public Class SmbSetup
 
 #End Region
 
-#Region " Declarations "
-
-    ' Res TMB type, TMB preview form
-
-    ' Parm array and Ts
-
-    ' DoNotHandle, Modified
-
-#End Region
-
 #Region " Private Subroutines/Functions "
 
     ''' <summary>
@@ -23,10 +13,10 @@ Partial Public Class SmbSetup
     ''' </summary>
     Private Function SetPositiveLessThanUnityValue(ByRef var As Decimal, ByVal obj As Object, ByVal NewText As String) As Decimal
         If IsNumeric(NewText) Then
-            Dim v As Decimal = CDec(Val(NewText))
+            Dim newval As Decimal = CDec(Val(NewText))
             ' For example, with var = 0.3, "0.5" gives 0.5, while "1" or "0.3" restores "0.3" and
             ' gives 0.
-            If (v > 0 And v < 1) AndAlso var <> v Then
+            If (newval > 0 And newval < 1) AndAlso var <> newval Then
                 var = CDec(Val(NewText))
                 obj.Text = var
                 DataModified(True)
@@ -176,7 +166,7 @@ Partial Public Class SmbSetup
                 .CF(k) = ConcFeed(k)
                 .CD(k) = ConcDesorbent(k)
             Next
-            For z = 1 To 4
+            For z = 1 To nZone
                 .ZoneLength(z) = ColsInZone(z) * ColLength
                 .v(z) = TmbFluidVelocity(z)
                 For k = 1 To NumComponents
@@ -196,12 +186,12 @@ Partial Public Class SmbSetup
     End Sub
 
     Private Sub Simulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Simulation.Click
-        Dim Parent As Jalnovia = ParentForm
+        Dim MainForm As Jalnovia = ParentForm
         ' The page in use decides whether an SMB run or a TMB run is set up.
         If InSmbPage Then
-            Parent.SmbRunSetup()
+            MainForm.SmbRunSetup()
         Else
-            Parent.TmbRunSetup()
+            MainForm.TmbRunSetup()
         End If
     End Sub
 
